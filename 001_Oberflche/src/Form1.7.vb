@@ -1,0 +1,11 @@
+Option Strict Off
+Option Explicit On
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form-Designer generierter Code "
+
+#End Region
+
+End Class
