@@ -96,7 +96,7 @@ Public Class DRP_Update
     Private Sub DRP_Update_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         setting(1) = GetSetting("WELBETOR", "DUREP_V", "DATABASE", "")
         setting(2) = GetSetting("WELBETOR", "DUREP_V", "Programm", "")
-        If setting(2) = "" Then
+        If setting(2) = "" And setting(1) <> "" Then
             setting(2) = Mid(setting(1), 1, Len(setting(1)) - 3)
         End If
         setting(3) = GetSetting("WELBETOR", "DUREP_V", "SAP", "")
@@ -393,7 +393,7 @@ Public Class DRP_Update
                 Next
             End If
 
-            If Dataview_IO.Count = 0 Then
+            If Dataview_IO Is Nothing OrElse Dataview_IO.Count = 0 Then
                 name = "no updates available "
                 MsgBox(name)
                 Abbruch = True
@@ -409,7 +409,7 @@ Public Class DRP_Update
                     Abbruch = True
                     Exit Sub
                 Else
-                    Abbruch = Not (auswerten_impressum())
+                    Abbruch = False
                 End If
             End If
         Else
@@ -482,7 +482,7 @@ Public Class DRP_Update
             Next
         End If
 
-        If Dataview_IO.Count = 0 Then
+        If Dataview_IO Is Nothing OrElse Dataview_IO.Count = 0 Then
             ' no updates found.
             name = "no updates available "
             MsgBox(name)
