@@ -161,7 +161,7 @@ Public Class Ftp
         If line.StartsWith("Command:  ") Then
             RaiseEvent CommandSent(Me, New FtpCommandSentEventArgs(line.Substring(10)))
         ElseIf line.StartsWith("Response: ") Then
-            RaiseEvent ResponseRead(Me, New FtpResponseReadEventArgs(line.Substring(10).Replace(vbLf & "Response: ", vbLf)))
+            RaiseEvent ResponseRead(Me, New FtpResponseReadEventArgs(line.Substring(10).Replace(Environment.NewLine & "Response: ", Environment.NewLine)))
         End If
     End Sub
 End Class
