@@ -16,6 +16,7 @@ Public Class UpdaterTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If server IsNot Nothing AndAlso Not server.HasExited Then server.Kill()
+        Directory.Delete(dir, True)
     End Sub
 
     ' Starts the program in dir (also its HOME) with the install folder dir; returns what the robot saw.
@@ -41,7 +42,7 @@ Public Class UpdaterTests
     Private Sub Serve(ByVal root As String, Optional ByVal password As String = "<FTP_PASSWORD_2>")
         Dim script As String = "import sys" & vbLf & "from pyftpdlib.authorizers import DummyAuthorizer" & vbLf &
             "from pyftpdlib.handlers import FTPHandler" & vbLf & "from pyftpdlib.servers import FTPServer" & vbLf &
-            "a = DummyAuthorizer(); a.add_user(sys.argv[1], sys.argv[2], sys.argv[3], perm='elr')" & vbLf &
+            "import logging; logging.basicConfig(level=logging.ERROR)" & vbLf & "a = DummyAuthorizer(); a.add_user(sys.argv[1], sys.argv[2], sys.argv[3], perm='elr')" & vbLf &
             "FTPHandler.authorizer = a" & vbLf & "FTPServer(('127.0.0.1', 21), FTPHandler).serve_forever()"
         server = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-c """ & script & """ ""<FTP_USER_2>"" """ & password & """ """ & root & """") With {.UseShellExecute = False})
         For i As Integer = 1 To 50
