@@ -9,7 +9,7 @@ set -e
 src="$(cd "$(dirname "$0")" && pwd)/002_DRPUPDATE/src"
 if [ -z "$IN_UPDATER_NS" ]; then
     dotnet build "$src/DRPUPDATE.vbproj" >/dev/null
-    exec env IN_UPDATER_NS=1 unshare -m -n "$0" "$@"
+    exec env IN_UPDATER_NS=1 unshare -m -n bash "$0" "$@"
 fi
 ip link set lo up
 hosts=$(mktemp)

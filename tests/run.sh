@@ -3,11 +3,12 @@
 # network namespace (only loopback; its own /etc/hosts maps updates.example to 127.0.0.1),
 # on a free Xvfb display, with MONO_IOMAP=all and a private HOME. Ends with "N passed, N failed".
 set -e
-cd "$(dirname "$0")/.."
+self="$(cd "$(dirname "$0")" && pwd)/run.sh"
+cd "$(dirname "$self")/.."
 if [ -z "$IN_TEST_NS" ]; then
     dotnet build tests/Tests.vbproj    # before the namespace: restore needs the network
     export NUGET_PACKAGES="${NUGET_PACKAGES:-$HOME/.nuget/packages}"
-    exec env IN_TEST_NS=1 unshare -m -n "$0" "$@"
+    exec env IN_TEST_NS=1 unshare -m -n bash "$self" "$@"
 fi
 ip link set lo up
 hosts=$(mktemp)
