@@ -142,7 +142,7 @@ Fehlermeldung:
         DRP_Eingabe.Dichte = 0
         Return Fehler
     End Function
-    Public Sub suche_Medium_Kenndaten_(ByVal Bez As String, ByVal SuchTemperatur As Double, ByVal Ist_gas As Boolean)
+    Public Sub suche_Medium_Kenndaten(ByVal Bez As String, ByVal SuchTemperatur As Double, ByVal Ist_gas As Boolean)
         Dim ID As Long
         Dim DPS_ku, DPS_go As Double
         Dim Temp_ku, Temp_go As Double
@@ -315,7 +315,7 @@ Fehlermeldung:
             DRP_Eingabe.Medium_Hand = True
         End If
         ' Gas data is always read at 0 °C here. The tabulated value goes to Dichte_IN, and Dichte
-        ' is obtained by dividing by Umrechnung_Norm_Betrieb, whereas suche_Medium_Kenndaten_
+        ' is obtained by dividing by Umrechnung_Norm_Betrieb, whereas suche_Medium_Kenndaten
         ' multiplies.
         If Ist_gas Then SuchTemperatur = 0
         Dataview_Medium_Kenndaten = New System.Data.DataView(Dataset_DRP.Tables("Messstoff_temp_Kenndaten"), "idm=" & ID.ToString, "Temperatur", DataViewRowState.CurrentRows)

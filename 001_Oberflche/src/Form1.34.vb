@@ -76,7 +76,7 @@ Partial Public Class Form1
     '--------------------------------------------------------------------------
     Private Sub Auswahlliste_wasser_gas()
 
-        If Me.DRP_Eingabe.Messstoff_Bezugszustand = True Then
+        If DRP_Eingabe.Messstoff_Bezugszustand = True Then
             Dataview_Bezug.RowFilter = ""
             CB_Bezug_gas.DataSource = Dataview_Bezug
             ' SelectedIndex 2 needs at least three rows in the unfiltered view, and index 0 needs
@@ -111,7 +111,7 @@ Partial Public Class Form1
             IB_Dichte_IN_gas.Visible = True
             LB_Dichte_gas_IN_EINH.Visible = True
             T_Zustand.Visible = True
-            If Me.DRP_Eingabe.Messstoff_Bezugszustand = True Then
+            If DRP_Eingabe.Messstoff_Bezugszustand = True Then
                 LB_Dichte_gas_IN.Visible = True
                 IB_Dichte_IN_gas.Visible = True
                 LB_Dichte_gas_IN_EINH.Visible = True
@@ -127,7 +127,7 @@ Partial Public Class Form1
                 T_Zustand.Visible = False
             End If
         Else
-            If Me.DRP_Eingabe.Messstoff_Bezugszustand = True Then
+            If DRP_Eingabe.Messstoff_Bezugszustand = True Then
                 Dataview_Bezug.RowFilter = ""
                 CB_Bezug_gas.DataSource = Dataview_Bezug
                 CB_Bezug_gas.SelectedIndex = 2

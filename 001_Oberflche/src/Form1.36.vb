@@ -50,19 +50,19 @@ Partial Public Class Form1
             ' pressure, viscosity, density, so only the first failing field is reported.
             If Fehler_Kontrolle_Anz_Stellen(IB_Druck_gas, Format_Max_Stellenzahl_Druck) = True Then
                 Meldungen_Löschen()
-                Meldungen_Anzeigen(39)
+                Meldungen_Anzeigen(39, 0, 0)
                 Meldungen_Fenster_aktiv()
                 Exit Sub
             End If
             If Fehler_Kontrolle_Anz_Stellen(IB_Viskosität_gas, Format_Max_Stellenzahl_Viskosität) = True Then
                 Meldungen_Löschen()
-                Meldungen_Anzeigen(6)
+                Meldungen_Anzeigen(6, 0, 0)
                 Meldungen_Fenster_aktiv()
                 Exit Sub
             End If
             If Fehler_Kontrolle_Anz_Stellen(IB_Dichte_gas, Format_Max_Stellenzahl_Dichte) = True Then
                 Meldungen_Löschen()
-                Meldungen_Anzeigen(7)
+                Meldungen_Anzeigen(7, 0, 0)
                 Meldungen_Fenster_aktiv()
                 Exit Sub
             End If

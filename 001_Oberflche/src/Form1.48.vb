@@ -3,7 +3,6 @@ Imports System.Drawing.Color
 Imports System.Data.OleDb
 Imports Oberfläche.standard
 Imports raltelor.standard
-Imports System.String
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
