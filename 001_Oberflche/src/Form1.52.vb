@@ -106,6 +106,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Modell_DrucK_prüfung1(ByVal gas_tab As Boolean)
         If DRP_Eingabe.Druck_Bezug <= 0 Then
+            If Fenberix_Auswahl Then Meldungen_Löschen()
             Meldungen_Anzeigen(4, DRP_Eingabe.Druck_Bezug, 0)
             If gas_tab Then
                 Fehler_Textbox_markieren(IB_Druck_gas)
