@@ -9,6 +9,7 @@ Module Robot
     Private busy As Boolean
 
     Sub Main(ByVal args() As String)
+        If args.Length > 0 AndAlso args(0) = "main" Then MainRobot.Run(args) : Return
         For Each a As String In args
             If a.StartsWith("set:") Then
                 Dim p() As String = a.Substring(4).Split(New Char() {":"c}, 2)
