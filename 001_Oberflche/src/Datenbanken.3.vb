@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports System.Data.OleDb
+Imports System.Data.Odbc
 Partial Module Datenbanken
     ''' <summary>
     ''' This reports whether Temperatur_Bezug lies within the tabulated temperatures of the selected
@@ -367,8 +367,8 @@ Fehlermeldung:
     ''' </summary>
     Public Function Anbinden_Uebergabe_von_V_offen() As Integer
         On Error GoTo Fehler
-        DataAdapter_drp = New OleDbDataAdapter("SELECT * FROM uebergabe_V where Freigabe=0 ORDER By Kundennr", Dataconnector_drp8)
-        CB_DRP2 = New System.Data.OleDb.OleDbCommandBuilder(DataAdapter_drp)
+        DataAdapter_drp = New OdbcDataAdapter("SELECT * FROM uebergabe_V where Freigabe=0 ORDER By Kundennr", Dataconnector_drp8)
+        CB_DRP2 = New System.Data.Odbc.OdbcCommandBuilder(DataAdapter_drp)
         ' FillSchema first gives the table its key and column types, which the command builder
         ' needs to generate update commands.
         DataAdapter_drp.FillSchema(Dataset_DRP, SchemaType.Source, "uebergabe_V")

@@ -11,19 +11,19 @@ Partial Module Datenbanken
 			If suche = "" Then
 				' With SQL_UG set, an empty search (Nothing also compares equal to "" here) lists
 				' every row with Freigabe=0 instead of one record.
-				DataAdapter_drp = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM uebergabe_V where Freigabe=0", Dataconnector_drp8)
+				DataAdapter_drp = New System.Data.Odbc.OdbcDataAdapter("SELECT * FROM uebergabe_V where Freigabe=0", Dataconnector_drp8)
 
 			Else
-				' OleDb binds ? placeholders by position, so only the order of adding parameters
+				' Odbc binds ? placeholders by position, so only the order of adding parameters
 				' matters, not the name.
-				DataAdapter_drp = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM uebergabe_V where (  suchfeld=?)", Dataconnector_drp8)
+				DataAdapter_drp = New System.Data.Odbc.OdbcDataAdapter("SELECT * FROM uebergabe_V where (  suchfeld=?)", Dataconnector_drp8)
 				DataAdapter_drp.SelectCommand.Parameters.AddWithValue("suchfeld", suche)
 
 			End If
 
 		Else
 
-			DataAdapter_drp = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM uebergabe_von_V where suchfeld=?", Dataconnector_drp3)
+			DataAdapter_drp = New System.Data.Odbc.OdbcDataAdapter("SELECT * FROM uebergabe_von_V where suchfeld=?", Dataconnector_drp3)
 			' If() turns Nothing into "", so a missing search key matches only rows whose suchfeld
 			' is empty.
 			DataAdapter_drp.SelectCommand.Parameters.AddWithValue("suchfeld", If(suche, ""))
@@ -33,7 +33,7 @@ Partial Module Datenbanken
 
 		' Zeile_K_Haus_anfügen saves through the commands this builder derives for
 		' DataAdapter_drp, so no other Anbinden call may replace the shared adapter in between.
-		CB_DRP2 = New System.Data.OleDb.OleDbCommandBuilder(DataAdapter_drp)
+		CB_DRP2 = New System.Data.Odbc.OdbcCommandBuilder(DataAdapter_drp)
 		If SQL_UG Then
 			'--------------------------------------
 			DataAdapter_drp.FillSchema(Dataset_DRP, SchemaType.Mapped, "uebergabe_V")
@@ -74,15 +74,15 @@ L0:
 		Dim Zufall As New Random()
 		Dim DataSet1 As New DataSet()
 
-		Dim com As System.Data.OleDb.OleDbCommandBuilder
+		Dim com As System.Data.Odbc.OdbcCommandBuilder
 
-		Dim DApter As System.Data.OleDb.OleDbDataAdapter
+		Dim DApter As System.Data.Odbc.OdbcDataAdapter
 
 
-		DApter = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM " & Canias_SQL_Table, Dataconnector_drp3)
+		DApter = New System.Data.Odbc.OdbcDataAdapter("SELECT * FROM " & Canias_SQL_Table, Dataconnector_drp3)
 		'----------------------------------------------------------------
 
-		com = New System.Data.OleDb.OleDbCommandBuilder(DApter)
+		com = New System.Data.Odbc.OdbcCommandBuilder(DApter)
 
 		Try
 
@@ -197,8 +197,8 @@ L0:
 		'Tab _Canias
 		'--------------------------------------
 		On Error GoTo L0
-		DataAdapter_drp = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM " & Canias_SQL_Table, Dataconnector_drp7)
-		CB_DRP = New System.Data.OleDb.OleDbCommandBuilder(DataAdapter_drp)
+		DataAdapter_drp = New System.Data.Odbc.OdbcDataAdapter("SELECT * FROM " & Canias_SQL_Table, Dataconnector_drp7)
+		CB_DRP = New System.Data.Odbc.OdbcCommandBuilder(DataAdapter_drp)
 		' Without FillSchema the table has no primary key, so a repeated call appends all rows
 		' again instead of refreshing them.
 		DataAdapter_drp.Fill(Dataset_DRP, "TAB_canias2")
@@ -214,8 +214,8 @@ L0:
 		'--------------------------------------
 		On Error GoTo L0
 
-		DataAdapter_drp = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM TAB_Berechnung", Dataconnector_drp6)
-		CB_DRP = New System.Data.OleDb.OleDbCommandBuilder(DataAdapter_drp)
+		DataAdapter_drp = New System.Data.Odbc.OdbcDataAdapter("SELECT * FROM TAB_Berechnung", Dataconnector_drp6)
+		CB_DRP = New System.Data.Odbc.OdbcCommandBuilder(DataAdapter_drp)
 		' FillSchema gives the table its primary key, so a repeated Fill updates existing rows
 		' instead of duplicating them.
 		DataAdapter_drp.FillSchema(Dataset_DRP, SchemaType.Mapped, "TAB_Berechnung")

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports System.Data.Odbc
 Imports Microsoft.Win32
 Imports System.Windows.Forms
 Imports Microsoft.VisualBasic

@@ -1,5 +1,5 @@
 Imports System.Data
-Imports System.Data.OleDb
+Imports System.Data.Odbc
 Imports office = Microsoft.Office.Core
 Imports Microsoft.Win32
 Imports System.Drawing.Printing

@@ -2,7 +2,7 @@
 
 Imports Microsoft.Win32
 Imports System.Math
-Imports System.Data.OleDb
+Imports System.Data.Odbc
 Imports Tabelle_Name1_Sample.DataSet_DRP
 Imports Oberfläche.standard
 Imports Oberfläche.modul1

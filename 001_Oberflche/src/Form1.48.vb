@@ -1,6 +1,6 @@
 Imports System.Math
 Imports System.Drawing.Color
-Imports System.Data.OleDb
+Imports System.Data.Odbc
 Imports Oberfläche.standard
 Imports raltelor.standard
 Imports System.String
@@ -91,8 +91,8 @@ Partial Public Class Form1
         Dim Anzahl, cmp As Integer
         Canias_run_aktiv = True
 
-        Dim DAText As OleDb.OleDbDataAdapter
-        Dim OleDbCommandBuilder1 As OleDb.OleDbCommandBuilder
+        Dim DAText As Odbc.OdbcDataAdapter
+        Dim OleDbCommandBuilder1 As Odbc.OdbcCommandBuilder
         Dim Max_auftragsnummer As Long
         Dim Text0 As String
         Dim Nachme As Boolean = True
@@ -104,10 +104,10 @@ Partial Public Class Form1
 
         ' Only unprocessed rows (state 0) are read, oldest autokey first. Every row handled below
         ' gets STATE 1 or 2 written back, so it is not fetched again.
-        DAText = New OleDb.OleDbDataAdapter("SELECT  * FROM " & Canias_SQL_Table & " where state=0 ORDER by autokey", Dataconnector_drp7)
+        DAText = New Odbc.OdbcDataAdapter("SELECT  * FROM " & Canias_SQL_Table & " where state=0 ORDER by autokey", Dataconnector_drp7)
         ' The command builder derives the UPDATE commands for DAText.Update, so it must stay alive
         ' until the loop ends.
-        OleDbCommandBuilder1 = New OleDb.OleDbCommandBuilder(DAText)
+        OleDbCommandBuilder1 = New Odbc.OdbcCommandBuilder(DAText)
 
         ' The first Fill creates the "canias" table and its columns if the dataset lacks them.
         ' Clear then drops rows left from an earlier run, because Fill adds to existing rows

@@ -4,7 +4,7 @@ Imports Oberfläche.newmediumdb
 Imports Oberfläche.standard
 Imports Oberfläche.rechenroutinen
 Imports Oberfläche.prüfroutinen
-Imports System.Data.OleDb
+Imports System.Data.Odbc
 Imports System.IO
 Imports System.Data.SqlClient
 Imports System.Math
@@ -212,7 +212,7 @@ Partial Public Class Form1
         Canias.Visible = Canias_Betrieb
         ' A new connection object is built from canias_serverstring on every toggle, whether
         ' Canias is being switched on or off.
-        Dataconnector_drp7 = New OleDbConnection(canias_serverstring)
+        Dataconnector_drp7 = New OdbcConnection(canias_serverstring)
 
     End Sub
 

@@ -801,16 +801,16 @@ Module Variablen
     ''' in this module. Each stays Nothing until it is assigned elsewhere, so using one before that
     ''' assignment raises NullReferenceException.
     ''' </summary>
-    Public Dataconnector_drp As OleDb.OleDbConnection 'Datenbankanbindung
-    Public Dataconnector_drp2 As OleDb.OleDbConnection 'Echte Anbindung für Tabellen
-    Public Dataconnector_drp3 As OleDb.OleDbConnection 'Echte Anbindung für Tabellen
-    Public Dataconnector_drp4 As OleDb.OleDbConnection 'Echte Anbindung für Tabellen
-    Public Dataconnector_drp5 As OleDb.OleDbConnection 'Echte Anbindung für Tabellen
-    Public Dataconnector_drp6 As OleDb.OleDbConnection
+    Public Dataconnector_drp As Odbc.OdbcConnection 'Datenbankanbindung
+    Public Dataconnector_drp2 As Odbc.OdbcConnection 'Echte Anbindung für Tabellen
+    Public Dataconnector_drp3 As Odbc.OdbcConnection 'Echte Anbindung für Tabellen
+    Public Dataconnector_drp4 As Odbc.OdbcConnection 'Echte Anbindung für Tabellen
+    Public Dataconnector_drp5 As Odbc.OdbcConnection 'Echte Anbindung für Tabellen
+    Public Dataconnector_drp6 As Odbc.OdbcConnection
 
-    Public Dataconnector_drp7 As OleDb.OleDbConnection
-    Public Dataconnector_drp8 As OleDb.OleDbConnection
-    Public DataAdapter_drp As OleDb.OleDbDataAdapter
+    Public Dataconnector_drp7 As Odbc.OdbcConnection
+    Public Dataconnector_drp8 As Odbc.OdbcConnection
+    Public DataAdapter_drp As Odbc.OdbcDataAdapter
     'Darabankstringname für Updatefunktion
     'Für die Datenbankleitungen in Global
     '#################################################################
@@ -827,8 +827,8 @@ Module Variablen
     '#################################################################
 
     Public Dataview_Setup As DataView
-    Public CB_DRP As OleDb.OleDbCommandBuilder
-    Public CB_DRP2 As OleDb.OleDbCommandBuilder
+    Public CB_DRP As Odbc.OdbcCommandBuilder
+    Public CB_DRP2 As Odbc.OdbcCommandBuilder
 
     Public Dataview_canias As DataView  'Sachnummer canias übergabe view
     Public Dataview_Uebergabe_V As DataView 'Übergabeview für die Daten, wird gespieichert und nach beenden an die Hauotform übergeben
