@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On 
 Imports System.Data.Odbc
-Imports System.Data.Odbc
 Imports VB = Microsoft.VisualBasic
 Imports Excel = Microsoft.Office.Interop.Excel
 
