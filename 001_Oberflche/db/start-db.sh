@@ -2,17 +2,17 @@
 # Starts a private MariaDB server on 127.0.0.1 that stands in for the Access files
 # (Einheiten, Messstoffe, rotameter, Fenberix, User) and the two SQL servers (Canias, Kalibrier_db),
 # creates the logins of the connection strings and loads the *.sql scripts of this folder.
-# Usage: start-db.sh [DATADIR]   (env DUREP_DB_PORT, default 3306 - the port the program uses)
+# Usage: start-db.sh [DATADIR]   (default /tmp/durep-db; env DUREP_DB_PORT, default 3306 = the port in the
+# program's connection strings, so only tools that take their own port can use another)
 # Needs: mariadb-server, odbc-mariadb, unixodbc (Debian 12).
 set -e
 DIR=$(cd "$(dirname "$0")" && pwd)
 DATA=${1:-${DUREP_DB_DIR:-/tmp/durep-db}}
 PORT=${DUREP_DB_PORT:-3306}
-SOCK=$DATA/mysqld.sock
 mkdir -p "$DATA"
 DATA=$(cd "$DATA" && pwd)
 SOCK=$DATA/mysqld.sock
-CLIENT="mariadb --no-defaults -uroot --socket=$SOCK"
+CLIENT="mariadb --no-defaults -u$(id -un) --socket=$SOCK"
 
 # The ODBC driver name the connection strings use
 if ! odbcinst -q -d -n "MariaDB Unicode" >/dev/null 2>&1; then
