@@ -27,8 +27,9 @@ INSERT INTO Meldungen VALUES (4,'Temperatur über dem Standardbereich','temperat
 (6,'Temperatur über #1 °C','temperature above #1 °C','température au-dessus de #1 °C'),(7,'Temperatur unter #1 °C','temperature below #1 °C','température en dessous de #1 °C'),
 (8,'Durchfluss unter dem Minimum','flow below the minimum','débit sous le minimum'),(9,'Durchfluss über dem Maximum','flow above the maximum','débit au-dessus du maximum'),
 (10,'Strömungsgeschwindigkeit zu hoch','flow velocity too high','vitesse d''écoulement trop élevée'),(11,'Druckverlust größer als der Betriebsdruck','pressure loss above the operating pressure','perte de charge supérieure à la pression de service'),
-(12,'Viskosität zu hoch','viscosity too high','viscosité trop élevée'),(16,'Kavitationsgefahr: Druck zu nah am Dampfdruck','cavitation risk: pressure too close to vapour pressure','risque de cavitation : pression trop proche de la pression de vapeur');
--- density g/cm³, viscosity mPas limits
-CREATE TABLE Grenzwerte (ID INT PRIMARY KEY, Dichte_min_G DOUBLE, Dichte_max_G DOUBLE, Visk_min_G DOUBLE, Visk_max_G DOUBLE, Dichte_min_FL DOUBLE, Dichte_max_FL DOUBLE,
- Visk_min_FL DOUBLE, Visk_max_FL DOUBLE, Visk_prüfung_Fl DOUBLE);
-INSERT INTO Grenzwerte VALUES (1,0.0005,0.5,0.005,0.1,0.3,2,0.1,1000,1000);
+(12,'Viskosität zu hoch','viscosity too high','viscosité trop élevée'),(13,'Viskosität außerhalb #1 bis #2 mPas','viscosity outside #1 to #2 mPas','viscosité hors de #1 à #2 mPas'),
+(14,'Dichte außerhalb #1 bis #2 g/cm³','density outside #1 to #2 g/cm³','masse volumique hors de #1 à #2 g/cm³'),
+(16,'Kavitationsgefahr: Druck zu nah am Dampfdruck','cavitation risk: pressure too close to vapour pressure','risque de cavitation : pression trop proche de la pression de vapeur');
+-- limits per phase: density g/cm³, viscosity mPas
+CREATE TABLE Grenzwerte (ID INT PRIMARY KEY, Grenzwert VARCHAR(20), GAS DOUBLE, FL DOUBLE);
+INSERT INTO Grenzwerte VALUES (1,'Dichte_min',0.0005,0.3),(2,'Dichte_max',0.5,2),(3,'Visk_min',0.005,0.1),(4,'Visk_max',0.1,1000),(5,'Visk_pruefung',0,1000);

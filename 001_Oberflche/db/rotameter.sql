@@ -62,17 +62,18 @@ INSERT INTO OPt_Regler VALUES (1,'RV1','Vordruckregler Gas','upstream controller
 (2,'RV2','Vordruckregler Flüssigkeit','upstream controller liquid','régulateur amont liquide',1,10,100),
 (3,'RG1','Gegendruckregler Gas','back-pressure controller gas','régulateur aval gaz',0,10,100),
 (4,'RG2','Gegendruckregler Flüssigkeit','back-pressure controller liquid','régulateur aval liquide',1,10,100);
-CREATE TABLE Modelle (ID INT PRIMARY KEY, Modell VARCHAR(10) UNIQUE, Anz_Grenzw INT NOT NULL, Grenz_temp DOUBLE NOT NULL, max_druck DOUBLE, `1_nr_Tab_bez` INT NOT NULL, `2_nr_Tab_bez` INT NOT NULL);
+-- Grenz_temp, min_temp, max_temp °C; max_druck bar (gauge)
+CREATE TABLE Modelle (ID INT PRIMARY KEY, Modell VARCHAR(10) UNIQUE, Anz_Grenzw INT NOT NULL, Grenz_temp DOUBLE NOT NULL, max_druck DOUBLE, `1_nr_Tab_bez` INT NOT NULL, `2_nr_Tab_bez` INT NOT NULL, min_temp DOUBLE, max_temp DOUBLE);
 INSERT INTO Modelle VALUES
-(1,'RAMC',2,200,40,11,12),
-(2,'RAKD',0,100,40,13,14),
-(3,'RAGM',2,200,40,13,12),
-(4,'RAGR',1,100,10,20,12),
-(5,'RAGG',1,100,10,18,12),
-(6,'RAGH',1,100,10,17,12),
-(7,'RAQN',1,100,10,19,12),
-(8,'RAGL',1,100,10,15,12),
-(9,'RAGK',1,100,10,16,12);
+(1,'RAMC',2,200,40,11,12,-80,300),
+(2,'RAKD',0,100,40,13,14,-40,200),
+(3,'RAGM',2,200,40,13,12,-40,200),
+(4,'RAGR',1,100,10,20,12,-20,120),
+(5,'RAGG',1,100,10,18,12,-20,120),
+(6,'RAGH',1,100,10,17,12,-20,120),
+(7,'RAQN',1,100,10,19,12,-20,120),
+(8,'RAGL',1,100,10,15,12,-20,120),
+(9,'RAGK',1,100,10,16,12,-20,120);
 CREATE TABLE Messr_Typ_A (ID INT PRIMARY KEY, Messrohrtyp VARCHAR(20));
 INSERT INTO Messr_Typ_A VALUES (1,'M'),(2,'G');
 -- Ausdehnungskoeffizient in 1e-6/K
@@ -128,10 +129,13 @@ INSERT INTO MB_Messstoff VALUES (1,'Luft',20,1.013,0.001205,0.01813),(2,'Wasser'
 CREATE TABLE Skalenbereich (ID INT PRIMARY KEY, Nr_Messr_Typ INT, F_oben DOUBLE, F_unten DOUBLE, FQ1_oben DOUBLE, FQ1_unten DOUBLE, Q0 DOUBLE, Q1 DOUBLE, Q2 DOUBLE, Q3 DOUBLE, Q4 DOUBLE,
  Design1 DOUBLE, Design2 DOUBLE, Design3 DOUBLE, Design4 DOUBLE, SKTF1 DOUBLE, SKTF2 DOUBLE, SKTF3 DOUBLE, SKTF4 DOUBLE);
 INSERT INTO Skalenbereich VALUES (1,1,1,1,1.6,1,1,1.6,2.5,4,10,1,2,3,4,0.05,0.1,0.1,0.2),(2,2,1,1,1.6,1,1,1.6,2.5,4,10,1,2,3,4,0.05,0.1,0.1,0.2);
-CREATE TABLE Ausw_gas (ID INT PRIMARY KEY, Nr_Modell INT, Nr_SWK_Werkstoff INT);
-INSERT INTO Ausw_gas VALUES (1,1,1),(2,2,1),(3,3,1),(4,4,2),(5,5,2),(6,6,2),(7,7,2),(8,8,2),(9,9,2);
+-- float materials allowed per model (Nr_Modell = Modelle.ID) and phase, with the model's density (g/cm³) and viscosity (mPas) limits
+CREATE TABLE Ausw_gas (ID INT PRIMARY KEY, Nr_Modell INT, Nr_SWK_Werkstoff INT, min_Dichte DOUBLE, max_Dichte DOUBLE, max_Viskositaet DOUBLE);
+INSERT INTO Ausw_gas VALUES (1,1,1,0.0005,0.05,1),(2,2,1,0.0005,0.05,1),(3,3,1,0.0005,0.05,1),(4,4,2,0.0005,0.05,1),(5,5,2,0.0005,0.05,1),(6,6,2,0.0005,0.05,1),
+(7,7,2,0.0005,0.05,1),(8,8,2,0.0005,0.05,1),(9,9,2,0.0005,0.05,1);
 CREATE TABLE Ausw_fl LIKE Ausw_gas;
-INSERT INTO Ausw_fl SELECT * FROM Ausw_gas;
+INSERT INTO Ausw_fl VALUES (1,1,1,0.5,2,100),(2,2,1,0.5,2,100),(3,3,1,0.5,2,100),(4,4,2,0.5,2,50),(5,5,2,0.5,2,50),(6,6,2,0.5,2,50),
+(7,7,2,0.5,2,50),(8,8,2,0.5,2,50),(9,9,2,0.5,2,50);
 CREATE TABLE Grenzwerte (ID INT PRIMARY KEY, Grenzwert VARCHAR(20), GAS DOUBLE);
 INSERT INTO Grenzwerte VALUES (1,'mc20ma',1),(2,'kd20ma',1);
 CREATE TABLE Einh_Mess_Umf (ID INT PRIMARY KEY, Bezeichnung VARCHAR(30));
@@ -251,12 +255,19 @@ INSERT INTO KN09 WITH RECURSIVE p(n) AS (SELECT 1 UNION ALL SELECT n+1 FROM p WH
 CREATE TABLE Meldungen (Nr_meldung INT PRIMARY KEY, Text_D_1 VARCHAR(255), Text_D_2 VARCHAR(255), Text_E_1 VARCHAR(255), Text_E_2 VARCHAR(255), Text_F_1 VARCHAR(255), Text_F_2 VARCHAR(255));
 INSERT INTO Meldungen VALUES
 (1,'Temperatur außerhalb der Mediendaten (#1 bis #2 °C)',NULL,'temperature outside the fluid data (#1 to #2 °C)',NULL,'température hors des données du fluide (#1 à #2 °C)',NULL),
+(2,'Temperatur außerhalb des Modellbereichs #1 bis #2 °C',NULL,'temperature outside the model range #1 to #2 °C',NULL,'température hors de la plage du modèle #1 à #2 °C',NULL),
+(3,'Druck über dem Maximaldruck des Modells #1 bar',NULL,'pressure above the maximum pressure of the model #1 bar',NULL,'pression au-dessus de la pression maximale du modèle #1 bar',NULL),
+(4,'Absolutdruck #1 bar: muss größer 0 sein',NULL,'absolute pressure #1 bar: must be above 0',NULL,'pression absolue #1 bar : doit être supérieure à 0',NULL),
+(5,'Viskosität über der Modellgrenze #1 mPas',NULL,'viscosity above the model limit #1 mPas',NULL,'viscosité au-dessus de la limite du modèle #1 mPas',NULL),
 (6,'Viskosität: zu viele Stellen',NULL,'viscosity: too many digits',NULL,'viscosité : trop de chiffres',NULL),
 (7,'Dichte: zu viele Stellen',NULL,'density: too many digits',NULL,'masse volumique : trop de chiffres',NULL),
 (8,'Durchfluss zu groß für diesen Messbereich','kleineren Qmax oder anderes Modell wählen','flow too high for this range','choose a smaller Qmax or another model','débit trop élevé pour cette échelle','choisir un Qmax plus petit ou un autre modèle'),
 (9,'Durchfluss zu klein für diesen Messbereich','größeren Qmax oder anderes Modell wählen','flow too low for this range','choose a larger Qmax or another model','débit trop faible pour cette échelle','choisir un Qmax plus grand ou un autre modèle'),
+(10,'Dichte außerhalb des Modellbereichs #1 bis #2 g/cm³',NULL,'density outside the model range #1 to #2 g/cm³',NULL,'masse volumique hors de la plage du modèle #1 à #2 g/cm³',NULL),
+(11,'Kein Durchfluss angegeben',NULL,'no flow given',NULL,'aucun débit indiqué',NULL),
 (12,'Viskosität zu hoch',NULL,'viscosity too high',NULL,'viscosité trop élevée',NULL),
 (13,'Viskosität über der Grenze #1 mPas',NULL,'viscosity above the limit #1 mPas',NULL,'viscosité au-dessus de la limite #1 mPas',NULL),
+(14,'Durchflusseinheit für dieses Modell nicht freigegeben',NULL,'flow unit not released for this model',NULL,'unité de débit non autorisée pour ce modèle',NULL),
 (21,'Temperatur über der Reglergrenze #1 °C',NULL,'temperature above the controller limit #1 °C',NULL,'température au-dessus de la limite du régulateur #1 °C',NULL),
 (25,'Temperatur über der Modellgrenze #1 °C',NULL,'temperature above the model limit #1 °C',NULL,'température au-dessus de la limite du modèle #1 °C',NULL),
 (28,'Druck über dem Nenndruck des Prozessanschlusses',NULL,'pressure above the rating of the process connection',NULL,'pression au-dessus de la pression nominale du raccord',NULL),
