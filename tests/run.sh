@@ -22,7 +22,11 @@ trap 'kill $xvfb' EXIT
 export DISPLAY=:$n MONO_IOMAP=all HOME=$(mktemp -d)
 sleep 1
 
-# --- services for the tests start here (the updater's tests start their own FTP server) ---
+# --- services for the tests (the updater's tests start their own FTP server) ---
+export DUREP_DB_DIR=$(mktemp -d)
+bash 001_Oberflche/db/start-db.sh "$DUREP_DB_DIR" >/dev/null
+trap 'kill $xvfb; kill $(cat $DUREP_DB_DIR/mysqld.pid)' EXIT
+bash stubs/printer/start-cups.sh >/dev/null 2>&1
 
 result=$(mktemp --suffix=.xml)
 status=0
