@@ -1,14 +1,14 @@
 ' Runs the main program (001_Oberflche) in this process for one test scenario; the tests start it
 ' as a child (End stops the process, and the modules keep their state). Arguments: main, the
 ' scenario as Class.Method, then set:SECTION:KEY=VALUE settings and the program's own arguments.
-' The scenario runs on the UI thread once Form1 has loaded and shows, with the form as argument;
+' The scenario runs on the UI thread once Form1 has loaded and is shown, with the form as argument;
 ' message boxes are printed as BOX lines and answered with the next of Answers, else OK/Yes.
 ' The child prints PASS, or FAIL and the exception, and exits.
 Module MainRobot
     Public Answers As New Queue(Of String)
     Private window As Oberfläche.Form1
     Private scenario As Reflection.MethodInfo
-    Private started As Boolean
+    Private started, shown As Boolean
 
     Sub Run(ByVal args() As String)
         For Each a As String In args.Skip(2)
@@ -24,6 +24,7 @@ Module MainRobot
         AddHandler t.Tick, AddressOf Tick
         t.Start()
         window = New Oberfläche.Form1
+        AddHandler window.Shown, Sub() shown = True
         Application.Run(window)
     End Sub
 
@@ -39,7 +40,7 @@ Module MainRobot
                 Return
             End If
         Next
-        If started OrElse Not window.Visible Then Return
+        If started OrElse Not shown Then Return
         started = True
         Dim code As Integer = 0
         Try

@@ -2,6 +2,7 @@
 # Builds the programs and the tests, then runs all tests with mono: inside a private mount and
 # network namespace (only loopback; its own /etc/hosts maps updates.example to 127.0.0.1),
 # on a free Xvfb display, with MONO_IOMAP=all and a private HOME. Ends with "N passed, N failed".
+# Arguments go to the xunit console runner (e.g. -class Tests.StartupTests).
 set -e
 self="$(cd "$(dirname "$0")" && pwd)/run.sh"
 cd "$(dirname "$self")/.."
@@ -31,7 +32,7 @@ bash stubs/printer/start-cups.sh >/dev/null 2>&1
 result=$(mktemp --suffix=.xml)
 status=0
 mono "$NUGET_PACKAGES/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" tests/bin/Debug/net48/Tests.exe \
-    -parallel none -xml "$result" || status=$?
+    -parallel none -xml "$result" "$@" || status=$?
 /usr/bin/python3 -c "
 import sys, xml.etree.ElementTree as E
 a = E.parse(sys.argv[1]).getroot().findall('assembly')
