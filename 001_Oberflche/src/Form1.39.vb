@@ -146,8 +146,10 @@ Partial Public Class Form1
         Status_Zeile.Panels(0).Text = Text
     End Sub
 
-    Private Sub StatusBar1_PanelClick(ByVal sender As Object, ByVal e As System.Windows.Forms.StatusBarPanelClickEventArgs)
-
+    Private Sub StatusBar1_PanelClick(ByVal sender As Object, ByVal e As System.Windows.Forms.StatusBarPanelClickEventArgs) Handles Status_Zeile.PanelClick
+        If e.StatusBarPanel Is german Then Sprache_wechseln(0)
+        If e.StatusBarPanel Is english Then Sprache_wechseln(1)
+        If e.StatusBarPanel Is france Then Sprache_wechseln(2)
     End Sub
 
     '=====================================================================================================================
@@ -286,6 +288,36 @@ Partial Public Class Form1
         PictureBox1.Visible = True
         If Not Lader_ok Then TabAusgabe.Visible = False
         standard.Meldungen_Löschen()
+    End Sub
+    Private Sub M4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles M4.Click
+        DRP_Eingabe.Modell = Model_Menu.MenuItems.Item(3).Text
+        Bild_fl.Image = ImageList1.Images(Button_nr(14))
+        Bild_gas.Image = ImageList1.Images(Button_nr(14))
+        PictureBox1.Image = Image_Anzeigebild.Images(Button_nr(14))
+        PictureBox1.Visible = True
+        If Not Lader_ok Then TabAusgabe.Visible = False
+        standard.Meldungen_Löschen()
+        Call Meldungen_ausblenden()
+    End Sub
+    Private Sub M5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles M5.Click
+        DRP_Eingabe.Modell = Model_Menu.MenuItems.Item(4).Text
+        Bild_fl.Image = ImageList1.Images(Button_nr(15))
+        Bild_gas.Image = ImageList1.Images(Button_nr(15))
+        PictureBox1.Image = Image_Anzeigebild.Images(Button_nr(15))
+        PictureBox1.Visible = True
+        If Not Lader_ok Then TabAusgabe.Visible = False
+        standard.Meldungen_Löschen()
+        Call Meldungen_ausblenden()
+    End Sub
+    Private Sub M6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles M6.Click
+        DRP_Eingabe.Modell = Model_Menu.MenuItems.Item(5).Text
+        Bild_fl.Image = ImageList1.Images(Button_nr(16))
+        Bild_gas.Image = ImageList1.Images(Button_nr(16))
+        PictureBox1.Image = Image_Anzeigebild.Images(Button_nr(16))
+        PictureBox1.Visible = True
+        If Not Lader_ok Then TabAusgabe.Visible = False
+        standard.Meldungen_Löschen()
+        Call Meldungen_ausblenden()
     End Sub
 
     Public Sub suche_nach_standardmodelle()

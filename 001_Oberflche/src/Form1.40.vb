@@ -191,6 +191,10 @@ Partial Public Class Form1
 
     End Sub
 
+    Private Sub Bezug_Nr_ID_gas_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bezug_Nr_ID_gas.TextChanged
+
+    End Sub
+
     Private Sub Zubehör_Menu_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Zubehör_Menu.Popup
 
     End Sub

@@ -71,6 +71,18 @@ Partial Public Class Form1
     Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
+
+    Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+
+    End Sub
+
+    ''' <summary>
+    ''' Removes the tray icon and stops the Canias polling when the window is gone.
+    ''' </summary>
+    Private Sub Form1_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+        NotifyIcon1.Visible = False
+        Timer_Canias.Enabled = False
+    End Sub
     Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub

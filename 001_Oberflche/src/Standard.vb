@@ -460,7 +460,7 @@ Fehler:
 
     End Sub
 
-    Public Function replace(ByVal in_str As String, ByVal SRC_char As Char, ByVal Rep_char As Char) As String
+    Private Function replace(ByVal in_str As String, ByVal SRC_char As Char, ByVal Rep_char As Char) As String
 
         Dim char_str As Char
         Dim Neu_str As String
@@ -579,7 +579,7 @@ Fehler:
                     signifikant = Format(Wert_mt, "0.00E00")
                 Else
                     If ZIF_nullen > 0 Then
-                        signifikant = Format(Wert_mt, "#0." & Mid("0000000000", 1, 0 - ZIF_nullen + SIG))
+                        signifikant = Format(Wert_mt, "#0." & Mid("0000000000", 1, ZIF_nullen + SIG))
                     Else
                         signifikant = Format(Wert_mt, "#0." & Mid("0000000000", 1, SIG))
                     End If

@@ -1095,12 +1095,12 @@ Module Variablen
     'dass bis Überschall vergrößert wird
     'Variable für die Erweiterung von Übergabemöglichkeit an andere Programme
     'hartcodierte variable
-    Public Temp_rel_C(2) As Double 'Variable für die Relativ höheren Temp im Zustand 1
+    Public Temp_rel_C() As Double = {0, 15.56, 20} 'Variable für die Relativ höheren Temp im Zustand 1
     ''' <summary>
-    ''' Temp_rel_C and Druck_rel_bar have upper bound 2, so each holds three Double values with
-    ''' indices 0 to 2, all 0 until they are set.
+    ''' Temp_rel_C and Druck_rel_bar hold the three states of CB_Bezug_gas_rel (Bezugsgroessen ID 3 to
+    ''' 5): 0 °C / 1.013 bar, 60 °F / 14.7 psi, 20 °C / 1.013 bar.
     ''' </summary>
-    Public Druck_rel_bar(2) As Double
+    Public Druck_rel_bar() As Double = {1.013, 1.01325, 1.013}
 #End Region
 
 End Module
