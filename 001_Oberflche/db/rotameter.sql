@@ -105,8 +105,20 @@ INSERT INTO SWK_A VALUES
 (9,'G3G',2,25.0,53.4,7.98,'KN03',0,'C'),
 (10,'G1F',2,10.0,4.1,7.98,'KN03',0,'A'),
 (11,'G2F',2,15.0,11.1,7.98,'KN03',0,'B'),
-(12,'G3F',2,25.0,25.2,7.98,'KN03',0,'C');
--- tube/float combinations; Nr_MB_Messstoff 1 gas (air), 2 liquid (water): QV_min/QV_max l/h of that medium at MB_Anfang/MB_Ende;
+(12,'G3F',2,25.0,25.2,7.98,'KN03',0,'C'),
+(13,'M1K',1,12.0,8.1,7.98,'KL01',1,'D'),
+(14,'M2K',1,20.0,17.9,7.98,'KL01',1,'E'),
+(15,'M3K',1,32.0,42.5,7.98,'KL01',1,'F'),
+(16,'M1L',1,12.0,3.7,7.98,'KL01',1,'D'),
+(17,'M2L',1,20.0,8.4,7.98,'KL01',1,'E'),
+(18,'M3L',1,32.0,20.3,7.98,'KL01',1,'F'),
+(19,'G1K',2,10.0,12.7,7.98,'KN03',0,'D'),
+(20,'G2K',2,15.0,34.8,7.98,'KN03',0,'E'),
+(21,'G3K',2,25.0,76.9,7.98,'KN03',0,'F'),
+(22,'G1L',2,10.0,5.9,7.98,'KN03',0,'D'),
+(23,'G2L',2,15.0,16.0,7.98,'KN03',0,'E'),
+(24,'G3L',2,25.0,36.3,7.98,'KN03',0,'F');
+-- tube/float combinations (13-24: the same tubes with the heavier float K/L, range x1.2); Nr_MB_Messstoff 1 gas (air), 2 liquid (water): QV_min/QV_max l/h of that medium at MB_Anfang/MB_Ende;
 -- Visko_Grenz -99 = no limit; Druckverlust mbar
 CREATE TABLE MR_SWK_Komb_A (ID INT PRIMARY KEY, Nr_SWK INT, Nr_MR INT, Nr_Messr_Typ INT, Nr_MB_Messstoff INT, Visko_Grenz DOUBLE, Standard_FL BIT(1), Standard_G BIT(1),
  QV_min DOUBLE, QV_max DOUBLE, Druckverlust DOUBLE);
@@ -122,7 +134,19 @@ INSERT INTO MR_SWK_Komb_A VALUES
 (9,9,6,2,1,-99.0,0,1,7828.024,43613.278,25.0),
 (10,10,4,2,2,-99.0,1,0,26.893,149.835,10.0),
 (11,11,5,2,2,-99.0,1,0,67.805,377.768,15.0),
-(12,12,6,2,2,-99.0,1,0,172.163,959.191,25.0);
+(12,12,6,2,2,-99.0,1,0,172.163,959.191,25.0),
+(13,13,1,1,1,-99.0,0,1,1518.698,8461.32,43.0),
+(14,14,2,1,1,-99.0,0,1,3790.941,21120.958,58.0),
+(15,15,3,1,1,-99.0,0,1,9398.721,52364.301,86.0),
+(16,16,1,1,2,-99.0,1,0,32.38,180.403,43.0),
+(17,17,2,1,2,-99.0,1,0,82.103,457.434,58.0),
+(18,18,3,1,2,-99.0,1,0,207.702,1157.195,86.0),
+(19,19,4,2,1,-99.0,0,1,1513.278,8431.118,14.0),
+(20,20,5,2,1,-99.0,0,1,3787.157,21099.876,22.0),
+(21,21,6,2,1,-99.0,0,1,9405.453,52401.812,36.0),
+(22,22,4,2,2,-99.0,1,0,32.561,181.414,14.0),
+(23,23,5,2,2,-99.0,1,0,81.817,455.835,22.0),
+(24,24,6,2,2,-99.0,1,0,207.363,1155.305,36.0);
 CREATE TABLE MB_Messstoff (ID INT PRIMARY KEY, Bezeichnung VARCHAR(30), Temperatur DOUBLE, Druck DOUBLE, Dichte DOUBLE, Viskosität DOUBLE);
 INSERT INTO MB_Messstoff VALUES (1,'Luft',20,1.013,0.001205,0.01813),(2,'Wasser',20,1.013,0.9982,1.002);
 -- one row per tube type; Q0..Q4 scale bands (one decade), SKTF scale division per band
@@ -141,7 +165,7 @@ INSERT INTO Grenzwerte VALUES (1,'mc20ma',1),(2,'kd20ma',1);
 CREATE TABLE Einh_Mess_Umf (ID INT PRIMARY KEY, Bezeichnung VARCHAR(30));
 INSERT INTO Einh_Mess_Umf VALUES (1,'Betriebszustand');
 CREATE TABLE Nennweite (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung VARCHAR(30), Anzeige_reihe INT);
-INSERT INTO Nennweite VALUES (1,'10','DN10',1),(2,'15','DN15',2),(3,'25','DN25',3),(4,'40','DN40',4);
+INSERT INTO Nennweite VALUES (1,'10','DN10',1),(2,'15','DN15',2),(3,'25','DN25',3),(4,'40','DN40',4),(5,'50','DN50',5);
 -- Druck: pressure rating (bar)
 CREATE TABLE Prozessanschl (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VARCHAR(60), Bezeichnung_E VARCHAR(60), Bezeichnung_F VARCHAR(60), Anzeige_reihe INT, Druck DOUBLE);
 INSERT INTO Prozessanschl VALUES (1,'F4','Flansch PN40','flange PN40','bride PN40',1,40),(2,'G6','Innengewinde PN16','female thread PN16','taraudage PN16',2,16),
@@ -157,7 +181,7 @@ CREATE TABLE Geraeteausf (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VA
 INSERT INTO Geraeteausf VALUES (1,'N','ohne Regler','without controller','sans régulateur',1,1,0,0),(2,'V','mit Vordruckregler','with upstream controller','avec régulateur amont',2,0,1,0),
 (3,'G','mit Gegendruckregler','with back-pressure controller','avec régulateur aval',3,0,0,1);
 CREATE TABLE Hilfsenerg_Ausg (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VARCHAR(60), Bezeichnung_E VARCHAR(60), Bezeichnung_F VARCHAR(60), Anzeige_reihe INT, standard BIT(1));
-INSERT INTO Hilfsenerg_Ausg VALUES (1,'N','ohne','none','sans',1,1),(2,'E','24 V DC, 4-20 mA','24 V DC, 4-20 mA','24 V DC, 4-20 mA',2,0);
+INSERT INTO Hilfsenerg_Ausg VALUES (1,'N','ohne','none','sans',1,1),(2,'E','24 V DC, 4-20 mA','24 V DC, 4-20 mA','24 V DC, 4-20 mA',2,1);
 CREATE TABLE Skalenausf (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VARCHAR(60), Bezeichnung_E VARCHAR(60), Bezeichnung_F VARCHAR(60), Anzeige_reihe INT);
 INSERT INTO Skalenausf VALUES (1,'D','Durchflussskala','flow scale','échelle de débit',1),(2,'P','Prozentskala','percent scale','échelle en pourcent',2);
 -- model tables (one layout for all ten): table 1 rows per combination/tube/tube type with size and connection, table 2 rows per indicator/housing/output/version
@@ -174,17 +198,53 @@ CREATE TABLE Modell_QN LIKE Modell_MC_Tab_1_A;
 CREATE TABLE Modell_GR_A LIKE Modell_MC_Tab_1_A;
 INSERT INTO Modell_MC_Tab_1_A (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
 (1,1,1,1,2,1,1,1,1,1,42,1.0,0,0),
-(2,1,1,1,2,2,1,1,1,0,42,1.0,0,0),
-(3,2,2,1,3,1,1,1,1,1,42,1.0,0,0),
-(4,2,2,1,3,2,1,1,1,0,42,1.0,0,0),
-(5,3,3,1,4,1,1,1,1,1,42,1.0,0,0),
-(6,3,3,1,4,2,1,1,1,0,42,1.0,0,0),
-(7,4,1,1,2,1,1,1,1,1,42,1.0,0,0),
-(8,4,1,1,2,2,1,1,1,0,42,1.0,0,0),
-(9,5,2,1,3,1,1,1,1,1,42,1.0,0,0),
-(10,5,2,1,3,2,1,1,1,0,42,1.0,0,0),
-(11,6,3,1,4,1,1,1,1,1,42,1.0,0,0),
-(12,6,3,1,4,2,1,1,1,0,42,1.0,0,0);
+(2,1,1,1,2,2,1,1,1,0,42,0.5,0,0),
+(3,1,1,1,3,1,1,1,1,1,42,1.0,0,0),
+(4,1,1,1,3,3,1,1,1,0,42,0.5,0,0),
+(5,2,2,1,3,1,1,1,1,1,42,1.0,0,0),
+(6,2,2,1,3,2,1,1,1,0,42,0.5,0,0),
+(7,2,2,1,4,1,1,1,1,1,42,1.0,0,0),
+(8,2,2,1,4,3,1,1,1,0,42,0.5,0,0),
+(9,3,3,1,4,1,1,1,1,1,42,1.0,0,0),
+(10,3,3,1,4,2,1,1,1,0,42,0.5,0,0),
+(11,3,3,1,5,1,1,1,1,1,42,1.0,0,0),
+(12,3,3,1,5,3,1,1,1,0,42,0.5,0,0),
+(13,4,1,1,2,1,1,1,1,1,42,1.0,0,0),
+(14,4,1,1,2,2,1,1,1,0,42,0.5,0,0),
+(15,4,1,1,3,1,1,1,1,1,42,1.0,0,0),
+(16,4,1,1,3,3,1,1,1,0,42,0.5,0,0),
+(17,5,2,1,3,1,1,1,1,1,42,1.0,0,0),
+(18,5,2,1,3,2,1,1,1,0,42,0.5,0,0),
+(19,5,2,1,4,1,1,1,1,1,42,1.0,0,0),
+(20,5,2,1,4,3,1,1,1,0,42,0.5,0,0),
+(21,6,3,1,4,1,1,1,1,1,42,1.0,0,0),
+(22,6,3,1,4,2,1,1,1,0,42,0.5,0,0),
+(23,6,3,1,5,1,1,1,1,1,42,1.0,0,0),
+(24,6,3,1,5,3,1,1,1,0,42,0.5,0,0),
+(25,13,1,1,2,1,1,1,1,1,42,1.0,0,0),
+(26,13,1,1,2,2,1,1,1,0,42,0.5,0,0),
+(27,13,1,1,3,1,1,1,1,1,42,1.0,0,0),
+(28,13,1,1,3,3,1,1,1,0,42,0.5,0,0),
+(29,14,2,1,3,1,1,1,1,1,42,1.0,0,0),
+(30,14,2,1,3,2,1,1,1,0,42,0.5,0,0),
+(31,14,2,1,4,1,1,1,1,1,42,1.0,0,0),
+(32,14,2,1,4,3,1,1,1,0,42,0.5,0,0),
+(33,15,3,1,4,1,1,1,1,1,42,1.0,0,0),
+(34,15,3,1,4,2,1,1,1,0,42,0.5,0,0),
+(35,15,3,1,5,1,1,1,1,1,42,1.0,0,0),
+(36,15,3,1,5,3,1,1,1,0,42,0.5,0,0),
+(37,16,1,1,2,1,1,1,1,1,42,1.0,0,0),
+(38,16,1,1,2,2,1,1,1,0,42,0.5,0,0),
+(39,16,1,1,3,1,1,1,1,1,42,1.0,0,0),
+(40,16,1,1,3,3,1,1,1,0,42,0.5,0,0),
+(41,17,2,1,3,1,1,1,1,1,42,1.0,0,0),
+(42,17,2,1,3,2,1,1,1,0,42,0.5,0,0),
+(43,17,2,1,4,1,1,1,1,1,42,1.0,0,0),
+(44,17,2,1,4,3,1,1,1,0,42,0.5,0,0),
+(45,18,3,1,4,1,1,1,1,1,42,1.0,0,0),
+(46,18,3,1,4,2,1,1,1,0,42,0.5,0,0),
+(47,18,3,1,5,1,1,1,1,1,42,1.0,0,0),
+(48,18,3,1,5,3,1,1,1,0,42,0.5,0,0);
 INSERT INTO Modell_KD_Tab_1_A (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
 (1,1,1,1,2,1,1,1,1,1,42,1.0,0,0),
 (2,1,1,1,2,1,1,1,2,1,42,1.0,1,0),
@@ -197,14 +257,32 @@ INSERT INTO Modell_KD_Tab_1_A (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr
 (9,5,2,1,3,1,1,1,1,1,42,1.0,0,0),
 (10,5,2,1,3,1,1,1,2,1,42,1.0,1,0),
 (11,6,3,1,4,1,1,1,1,1,42,1.0,0,0),
-(12,6,3,1,4,1,1,1,2,1,42,1.0,1,0);
+(12,6,3,1,4,1,1,1,2,1,42,1.0,1,0),
+(13,13,1,1,2,1,1,1,1,1,42,1.0,0,0),
+(14,13,1,1,2,1,1,1,2,1,42,1.0,1,0),
+(15,14,2,1,3,1,1,1,1,1,42,1.0,0,0),
+(16,14,2,1,3,1,1,1,2,1,42,1.0,1,0),
+(17,15,3,1,4,1,1,1,1,1,42,1.0,0,0),
+(18,15,3,1,4,1,1,1,2,1,42,1.0,1,0),
+(19,16,1,1,2,1,1,1,1,1,42,1.0,0,0),
+(20,16,1,1,2,1,1,1,2,1,42,1.0,1,0),
+(21,17,2,1,3,1,1,1,1,1,42,1.0,0,0),
+(22,17,2,1,3,1,1,1,2,1,42,1.0,1,0),
+(23,18,3,1,4,1,1,1,1,1,42,1.0,0,0),
+(24,18,3,1,4,1,1,1,2,1,42,1.0,1,0);
 INSERT INTO Modell_GR_A (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
 (1,7,4,2,1,3,1,1,1,1,0,0.0,0,0),
 (2,8,5,2,2,3,1,1,1,1,0,0.0,0,0),
 (3,9,6,2,3,3,1,1,1,1,0,0.0,0,0),
 (4,10,4,2,1,3,1,1,1,1,0,0.0,0,0),
 (5,11,5,2,2,3,1,1,1,1,0,0.0,0,0),
-(6,12,6,2,3,3,1,1,1,1,0,0.0,0,0);
+(6,12,6,2,3,3,1,1,1,1,0,0.0,0,0),
+(7,19,4,2,1,3,1,1,1,1,0,0.0,0,0),
+(8,20,5,2,2,3,1,1,1,1,0,0.0,0,0),
+(9,21,6,2,3,3,1,1,1,1,0,0.0,0,0),
+(10,22,4,2,1,3,1,1,1,1,0,0.0,0,0),
+(11,23,5,2,2,3,1,1,1,1,0,0.0,0,0),
+(12,24,6,2,3,3,1,1,1,1,0,0.0,0,0);
 INSERT INTO Modell_GG (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
 (1,0,4,2,1,3,1,1,1,1,0,0.0,0,0),
 (2,0,5,2,2,3,1,1,1,1,0,0.0,0,0),
@@ -227,8 +305,10 @@ INSERT INTO Modell_GK (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennwei
 (3,0,6,2,3,3,1,1,1,1,0,0.0,0,0);
 INSERT INTO Modell_MC_GM_Tab_2 (ID, Nr_Anzeigeteil, Nr_Gehäuse, Nr_Hilfsenerg_Ausgang, Nr_Geräteausf) VALUES
 (1,1,1,1,1),
-(2,2,1,1,1),
-(3,3,2,2,1);
+(2,1,2,1,1),
+(3,2,1,1,1),
+(4,3,1,2,1),
+(5,3,2,2,1);
 INSERT INTO Modell_KD_Tab_2 (ID, Nr_Anzeigeteil, Nr_Gehäuse, Nr_Hilfsenerg_Ausgang, Nr_Geräteausf) VALUES
 (1,1,1,1,1),
 (2,1,1,1,2),

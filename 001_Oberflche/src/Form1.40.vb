@@ -214,8 +214,10 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub BT_alle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub BT_alle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Auswahl_alle.Click
+        ' Lists every device left after the calculation in rank order, not only Reihe 0.
+        Dataview_Anzeige.RowFilter = ""
+        Call Aktualisiere_Auswahl()
     End Sub
 
     Private Sub BT_Standard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -383,6 +385,18 @@ Einde2:
 
 
     Private Sub Tab2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab2.Click
+
+    End Sub
+
+    Private Sub LIST_Auswahl_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles LIST_Auswahl.GotFocus
+
+    End Sub
+
+    Private Sub Tab3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab3.Click
+
+    End Sub
+
+    Private Sub Tab3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tab3.GotFocus
 
     End Sub
 

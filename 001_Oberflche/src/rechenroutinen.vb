@@ -605,7 +605,10 @@ Exit_:
 
             Else
                 ' Searches downward for the highest column below RUv. A cannot be 36 here because
-                ' RUv is below Rubbel(36), so A + 1 stays within 36.
+                ' RUv is below Rubbel(36), so A + 1 stays within 36. An RUv up to Rubbel(2) keeps
+                ' the lowest bracket preset here.
+                qv1 = Rubbel(1)
+                qv2 = Rubbel(2)
                 For A = 36 To 2 Step -1
                     If RUv > Rubbel(A) Then
                         qv1 = Rubbel(A)
@@ -1064,7 +1067,7 @@ Weiter:
 
             End Select
 
-            Datarow_Anzeige("Nr_Messrohr_Typ") = Dataview_Rohrkombi(pos).Row("Druckverlust")
+            Datarow_Anzeige("Nr_Messrohr_Typ") = Dataview_Rohrkombi(pos).Row("Nr_Messr_Typ")
             Datarow_Anzeige("Druckverlust") = Dataview_Rohrkombi(pos).Row("Druckverlust")
             Datarow_Anzeige("Maximaldruck") = Dataview_Rohrkombi(pos).Row("Maximaldruck")
             Datarow_Anzeige("Visko_Grenz") = Dataview_Rohrkombi(pos).Row("Visko_Grenz")
@@ -2066,8 +2069,8 @@ Exit_:
                         Datarow_TAB_Prozessanschluss("druck") = Dataview_Prozessanschluss(0).Row("druck")
 
                         If DRP_Eingabe.Modell = "RAMC" Or DRP_Eingabe.Modell = "RAGM" Then
-                            Datarow_TAB_Prozessanschluss("Meld_Dämpf") = Dataview_ModellCode(0).Row("Meld_Dämpf")
-                            Datarow_TAB_Prozessanschluss("Dämpfung") = Dataview_ModellCode(0).Row("Dämpfung")
+                            Datarow_TAB_Prozessanschluss("Meld_Dämpf") = Dataview_ModellCode(j - 1).Row("Meld_Dämpf")
+                            Datarow_TAB_Prozessanschluss("Dämpfung") = Dataview_ModellCode(j - 1).Row("Dämpfung")
                         End If
                         Select Case Sprache
                             Case 0
