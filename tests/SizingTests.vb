@@ -42,5 +42,25 @@ Public Class SizingTests
         Console.WriteLine("Q " & Oberfläche.Variablen.DRP_Eingabe.Qmax & " " & Oberfläche.Variablen.DRP_Eingabe.qmax_Einheit & " T " & Oberfläche.Variablen.DRP_Eingabe.Temperatur_Bezug & " p " & Oberfläche.Variablen.DRP_Eingabe.Druck_Bezug & " rho " & Oberfläche.Variablen.DRP_Eingabe.Dichte_bezug)
         f.BT_Berechnen.PerformClick()
         Dump(f)
+        If Environment.GetEnvironmentVariable("PC") <> "1" Then Return
+        f.LIST_Auswahl.Items(0).Focused = True
+        f.LIST_Auswahl.Items(0).Selected = True
+        Console.WriteLine("BTMC " & f.BT_Modell_Code.Enabled & " [" & Oberfläche.Variablen.DRP_Eingabe.Auswahl_Anzeigestring & "] " & (f.LIST_Auswahl.FocusedItem Is Nothing) & " " & f.LIST_Auswahl.Items(0).ToString)
+        f.BT_Modell_Code.PerformClick()
+        Code(f)
+        f.AW_Nennweite.SelectedIndex = f.AW_Nennweite.Items.Count - 1
+        Code(f)
+        If f.AW_Anzeigeteil.Visible Then f.AW_Anzeigeteil.SelectedIndex = f.AW_Anzeigeteil.Items.Count - 1
+        Code(f)
+    End Sub
+
+    Shared Sub Code(ByVal f As Oberfläche.Form1)
+        Console.WriteLine("CODE " & f.ANZ_Modellcode.Text)
+        For Each c As ComboBox In New ComboBox() {f.AW_Nennweite, f.AW_Prozessanschluss, f.AW_Anzeigeteil, f.AW_Gehäuse, f.AW_HIAUS, f.AW_Geräteausf, f.AW_Anschluss, f.AW_Armatur, f.AW_Skalenausf}
+            Dim l As New List(Of String)
+            For Each o As Object In c.Items : l.Add(o.ToString) : Next
+            Console.WriteLine("  " & c.Name & " [" & c.Text & "] " & c.Visible & " {" & String.Join("|", l) & "}")
+        Next
+        For Each o As Object In f.LB_Gerätedaten.Items : Console.WriteLine("  LB " & o.ToString) : Next
     End Sub
 End Class

@@ -237,7 +237,8 @@ Partial Public Class Form1
         On Error GoTo Einde2
 
 
-        Auswahl_item = LIST_Auswahl.FocusedItem.ToString
+        ' Built as .NET's ListViewItem.ToString writes it; Mono's omits the braces.
+        Auswahl_item = "ListViewItem: {" & LIST_Auswahl.FocusedItem.Text & "}"
         ' ListViewItem.ToString returns "ListViewItem: {text}". Starting at character 16 skips the
         ' 15-character prefix, and dropping the last character removes the "}". Example:
         ' "ListViewItem: {RAKD 10}" gives "RAKD 10". Only 60 characters after the prefix are kept.

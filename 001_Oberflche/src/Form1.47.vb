@@ -416,6 +416,181 @@ L17:
         DRP_Eingabe.Auswahl_Anschluss_txt = AW_Anschluss.Text
     End Sub
 
+    Private Sub AW_Nennweite_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Nennweite.TextChanged
+        DRP_Eingabe.Auswahl_Nennweite_TXT = AW_Nennweite.Text
+    End Sub
+
+    Private Sub AW_Prozessanschluss_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Prozessanschluss.TextChanged
+        DRP_Eingabe.Auswahl_Prozessanschluss_txt = AW_Prozessanschluss.Text
+    End Sub
+
+    Private Sub AW_Anzeigeteil_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Anzeigeteil.TextChanged
+        DRP_Eingabe.Auswahl_Anzeigeteil_TXT = AW_Anzeigeteil.Text
+    End Sub
+
+    Private Sub AW_Gehäuse_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Gehäuse.TextChanged
+        DRP_Eingabe.Auswahl_Gehäuse_txt = AW_Gehäuse.Text
+    End Sub
+
+    Private Sub AW_HIAUS_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_HIAUS.TextChanged
+        DRP_Eingabe.Auswahl_HIAUS_txt = AW_HIAUS.Text
+    End Sub
+
+    ''' <summary>
+    ''' A new nominal size refills the process connections that fit it (metal: the standard one is
+    ''' preselected; glass: all lists below it) and rebuilds the model code.
+    ''' </summary>
+    Private Sub AW_Nennweite_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Nennweite.SelectedIndexChanged
+        Dim j As Integer
+        DRP_Eingabe.Auswahl_Nennweite_ID = suche_nennweite_ID(AW_Nennweite.Text)
+        Select Case DRP_Eingabe.Modell
+            Case "RAMC", "RAGM", "RAKD"
+                If berechnung_Prozessanschluss_MC(DRP_Eingabe.Auswahl_MR_SWK_ID, DRP_Eingabe.Auswahl_Nennweite_ID) = True Then
+                    DataView_TAB_Prozessanschluss = New DataView(Dataset_DRP.Tables("Tab_prozessanschluss"), "", "Anzeige_reihe", DataViewRowState.CurrentRows)
+                    AW_Prozessanschluss.Items.Clear()
+                    For j = 1 To DataView_TAB_Prozessanschluss.Count
+                        AW_Prozessanschluss.Items.Add(DataView_TAB_Prozessanschluss(j - 1).Row.Item("Bezeichnung"))
+                    Next j
+                    AW_Prozessanschluss.Refresh()
+                    If Merker_Prozessanschluss <> "" Then AW_Prozessanschluss.Text = Merker_Prozessanschluss
+                End If
+            Case "RAGG", "RAGH", "RAQN", "RAGL", "RAGK", "RAGR"
+                berechnen_Glasrohre_ab_NWx()
+                Tabelle_Glasrohr_Prozessanschluss_Anbinden()
+        End Select
+        erzeuge_Modellcode()
+    End Sub
+
+    Private Sub AW_Prozessanschluss_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Prozessanschluss.SelectedIndexChanged
+        suche_Prozessanschluss_ID(AW_Prozessanschluss.Text)
+        Select Case DRP_Eingabe.Modell
+            Case "RAKD"
+                berechnen_gehäuse_KD()
+            Case "RAGG", "RAGH", "RAQN", "RAGL", "RAGK"
+                berechne_Anschluss()
+                Tabelle_Glasrohr_Anschluss_Anbinden()
+        End Select
+        erzeuge_Modellcode()
+    End Sub
+
+    Private Sub AW_Anschluss_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Anschluss.SelectedIndexChanged
+        suche_Anschluss_id(AW_Anschluss.Text)
+        berechne_Armatur()
+        Tabelle_Glasrohr_Armatur_Anbinden()
+        erzeuge_Modellcode()
+    End Sub
+
+    Private Sub AW_Armatur_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Armatur.SelectedIndexChanged
+        suche_Armatur_id(AW_Armatur.Text)
+        berechne_Geräteausführung()
+        Tabelle_Geräteausführung_Anbinden()
+        erzeuge_Modellcode()
+    End Sub
+
+    Private Sub AW_Geräteausf_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Geräteausf.SelectedIndexChanged
+        suche_geräteausf_ID(AW_Geräteausf.Text)
+        Select Case DRP_Eingabe.Modell
+            Case "RAGG", "RAGH", "RAQN", "RAGL", "RAGK"
+                Tabelle_Glasrohre_Skalenausführung_Anbinden()
+        End Select
+        erzeuge_Modellcode()
+    End Sub
+
+    Private Sub AW_Skalenausf_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Skalenausf.SelectedIndexChanged
+        suche_skalenausf_ID(AW_Skalenausf.Text)
+        erzeuge_Modellcode()
+    End Sub
+
+    ''' <summary>
+    ''' A new display part refills the housings and outputs offered with it (standard ones
+    ''' preselected) and rebuilds the model code.
+    ''' </summary>
+    Private Sub AW_Anzeigeteil_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Anzeigeteil.SelectedIndexChanged
+        Dim j As Integer
+        Dim ID_Anzeigeteil As Integer = suche_Anzeigeteil_ID(AW_Anzeigeteil.Text)
+        If Berechnen_Gehäuse_MC_GM(ID_Anzeigeteil) = True Then
+            DataView_TAB_Gehäuse = New DataView(Dataset_DRP.Tables("Tab_gehäuse"), "", "Anzeige_reihe", DataViewRowState.CurrentRows)
+            AW_Gehäuse.Items.Clear()
+            For j = 1 To DataView_TAB_Gehäuse.Count
+                AW_Gehäuse.Items.Add(DataView_TAB_Gehäuse(j - 1).Row.Item("Bezeichnung"))
+            Next j
+            AW_Gehäuse.Refresh()
+            If Merker_Gehäuse <> "" Then AW_Gehäuse.Text = Merker_Gehäuse
+        End If
+        If Berechnen_HiAus_MC_GM(ID_Anzeigeteil) = True Then
+            DataView_TAB_HiAus = New DataView(Dataset_DRP.Tables("Tab_hiaus"), "", "Anzeige_reihe", DataViewRowState.CurrentRows)
+            AW_HIAUS.Items.Clear()
+            For j = 1 To DataView_TAB_HiAus.Count
+                AW_HIAUS.Items.Add(DataView_TAB_HiAus(j - 1).Row.Item("Bezeichnung"))
+            Next j
+            AW_HIAUS.Refresh()
+            If Merker_HiAus <> "" Then AW_HIAUS.Text = Merker_HiAus
+        End If
+        erzeuge_Modellcode()
+    End Sub
+
+    Private Sub AW_Gehäuse_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_Gehäuse.SelectedIndexChanged
+        suche_gehäuse_ID(AW_Gehäuse.Text)
+        erzeuge_Modellcode()
+    End Sub
+
+    Private Sub AW_HIAUS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_HIAUS.SelectedIndexChanged
+        suche_HiAus_ID(AW_HIAUS.Text)
+        erzeuge_Modellcode()
+    End Sub
+
+    ''' <summary>
+    ''' The style is taken as typed or chosen; it ends the code of RAGM, RAMC and RAKD.
+    ''' </summary>
+    Private Sub AW_STyle_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AW_STyle.SelectedIndexChanged
+        DRP_Eingabe.Auswahl_STYLE_Code = AW_STyle.Text.Trim
+        erzeuge_Modellcode()
+    End Sub
+
+    ''' <summary>
+    ''' The drawing number of QK, QKE and QI/QIV is part of their model code.
+    ''' </summary>
+    Private Sub T_Zeichnung1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Zeichnung1.TextChanged
+        erzeuge_Modellcode()
+    End Sub
+
+    Private Sub T_Zeichnung2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Zeichnung2.TextChanged
+        erzeuge_Modellcode()
+    End Sub
+
+    Private Sub T_Zeichnung2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles T_Zeichnung2.GotFocus
+        T_Zeichnung2.SelectAll()
+        Fehler_Textbox_freigeben(T_Zeichnung2)
+    End Sub
+
+    Private Sub CB_Regler_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_Regler.CheckedChanged
+        DRP_Eingabe.Auswahl_Geräteausf_Mit_Regler = CB_Regler.Checked
+    End Sub
+
+    Private Sub ANZ_Modellcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ANZ_Modellcode.Click
+
+    End Sub
+
+    Private Sub AWL_Gehäuse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AWL_Gehäuse.Click
+
+    End Sub
+
+    Private Sub AWL_Prozessanschluss_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AWL_Prozessanschluss.Click
+
+    End Sub
+
+    Private Sub AWL_Style_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AWL_Style.Click
+
+    End Sub
+
+    Private Sub BT_Modell_Code_ContextMenuChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BT_Modell_Code.ContextMenuChanged
+
+    End Sub
+
+    Private Sub LB_Gerätedaten_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LB_Gerätedaten.SelectedIndexChanged
+
+    End Sub
+
 
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 

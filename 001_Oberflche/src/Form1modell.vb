@@ -135,6 +135,7 @@ Partial Public Class Form1
                             AW_Prozessanschluss.Items.Add(DataView_TAB_Prozessanschluss(j - 1).Row.Item("Bezeichnung"))
                         Next j
                         AW_Prozessanschluss.Refresh()
+                        If Merker_Prozessanschluss <> "" Then AW_Prozessanschluss.Text = Merker_Prozessanschluss
                     End If
                     'Anzeigeteil initialsieren
                     Berechnen_Anzeigeteil_MC_GM()
@@ -226,6 +227,7 @@ Partial Public Class Form1
                             AW_Prozessanschluss.Items.Add(DataView_TAB_Prozessanschluss(j - 1).Row.Item("Bezeichnung"))
                         Next j
                         AW_Prozessanschluss.Refresh()
+                        If Merker_Prozessanschluss <> "" Then AW_Prozessanschluss.Text = Merker_Prozessanschluss
                     End If
                     'Anzeigeteil initialsieren
                     Berechnen_Anzeigeteil_MC_GM()
@@ -334,6 +336,7 @@ Partial Public Class Form1
                             AW_Prozessanschluss.Items.Add(DataView_TAB_Prozessanschluss(j - 1).Row.Item("Bezeichnung"))
                         Next j
                         AW_Prozessanschluss.Refresh()
+                        If Merker_Prozessanschluss <> "" Then AW_Prozessanschluss.Text = Merker_Prozessanschluss
                     End If
 
                     'Anzeigeteil initialsieren

@@ -2519,7 +2519,7 @@ Exit_:
 
         Else
             suche_skalenausf_ID = 0
-            DRP_Eingabe.Auswahl_Anschluss_ID = 0
+            DRP_Eingabe.Auswahl_Skalenausf_ID = 0
 
 
         End If
@@ -2629,7 +2629,7 @@ Exit_:
 
         Else
             suche_gehäuse_ID = 0
-            DRP_Eingabe.Auswahl_Anzeigeteil_ID = 0
+            DRP_Eingabe.Auswahl_Gehäuse_ID = 0
         End If
     End Function
     Public Function suche_HiAus_ID(ByVal Bezeichnung As String) As Integer
@@ -2651,7 +2651,7 @@ Exit_:
 
         Else
             suche_HiAus_ID = 0
-            DRP_Eingabe.Auswahl_Anzeigeteil_ID = 0
+            DRP_Eingabe.Auswahl_HIAUS_ID = 0
         End If
 Exit_:
     End Function
@@ -2668,8 +2668,8 @@ Exit_:
 
         Else
             suche_geräteausf_ID = 1
-            DRP_Eingabe.Auswahl_Anzeigeteil_ID = 1
-            DRP_Eingabe.Auswahl_Anzeigeteil_Code = "NNN"
+            DRP_Eingabe.Auswahl_Geräteausf_ID = 1
+            DRP_Eingabe.Auswahl_Geräteausf_Code = "NNN"
         End If
     End Function
 #End Region
