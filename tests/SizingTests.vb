@@ -1,66 +1,76 @@
-' Sizing (J7): calculate, rank and pick a rotameter.
+' Sizing (J7): check values, calculate, rank and pick a rotameter (issue 8).
 Public Class SizingTests
     <Fact>
-    Public Sub Probe()
-        Console.WriteLine(Start("SizingTests.ProbeRun"))
+    Public Sub AirRanksDevicesAndLargerFlowPicksLargerDevice()
+        Pass("SizingTests.Air")
     End Sub
 
-    Shared Sub Modell(ByVal f As Oberfläche.Form1, ByVal name As String)
-        For Each b As ToolBarButton In f.ToolBar2.Buttons
-            If b.ToolTipText = name Then
-                GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar2, New Object() {New ToolBarButtonClickEventArgs(b)})
-            End If
-        Next
+    <Fact>
+    Public Sub WaterRanksDevices()
+        Pass("SizingTests.Water")
     End Sub
 
-    Shared Sub Dump(ByVal f As Oberfläche.Form1)
-        For Each it As ListViewItem In f.LIST_Auswahl.Items
-            Console.WriteLine("ITEM " & it.Text)
-        Next
-        For Each r As DataRow In Oberfläche.Variablen.Dataset_DRP.Tables("Anzeige").Rows
-            Console.WriteLine("ANZ " & r("Beschreibung") & " skt " & r("SKT_Typ").ToString & " reihe " & r("Reihe").ToString & " teiler " & r("Teiler").ToString)
-        Next
-        For Each r As DataRowView In Oberfläche.Variablen.Dataview_Rohrkombi
-            Console.WriteLine("RK " & r("ID").ToString & " " & r("MR_Code").ToString & " qmax " & r("Qbe_max").ToString & " qmin " & r("Qbe_min").ToString & " skt " & r("SKT_Typ").ToString & " err " & r("ERR_ru").ToString)
-        Next
+    <Fact>
+    Public Sub FlowNoDeviceTakesEndsInMessage()
+        Assert.Contains("BOX (9)", Pass("SizingTests.TooLarge"))
     End Sub
 
-    Public Shared Sub ProbeRun(ByVal f As Oberfläche.Form1)
-        Dim m As String = Environment.GetEnvironmentVariable("PM")
-        Dim gas As Boolean = Environment.GetEnvironmentVariable("PG") = "1"
+    ' Chooses the model on the toolbar, enters Qmax on the phase's tab, checks and calculates as a
+    ' user does; the tube type, if given, is chosen after the check.
+    Friend Shared Sub Rechnen(ByVal f As Oberfläche.Form1, ByVal modell As String, ByVal gas As Boolean, ByVal einheit As String, ByVal qmax As String, Optional ByVal rohr As String = "")
         If Not gas Then f.TabControl1.SelectedIndex = 1
-        Modell(f, m)
-        If gas Then
-            f.CB_DF_Einheit_gas.Text = Environment.GetEnvironmentVariable("PU")
-            f.IB_Qmax_gas.Text = Environment.GetEnvironmentVariable("PQ") : MainRobot.Fire(f.IB_Qmax_gas, "LostFocus")
-            f.Prüfbutton_gas.PerformClick()
-        Else
-            f.CB_DF_Einheit_fl.Text = Environment.GetEnvironmentVariable("PU")
-            f.IB_Qmax_fl.Text = Environment.GetEnvironmentVariable("PQ") : MainRobot.Fire(f.IB_Qmax_fl, "LostFocus")
-            f.prüfbutton_fl.PerformClick()
-        End If
-        Console.WriteLine("Q " & Oberfläche.Variablen.DRP_Eingabe.Qmax & " " & Oberfläche.Variablen.DRP_Eingabe.qmax_Einheit & " T " & Oberfläche.Variablen.DRP_Eingabe.Temperatur_Bezug & " p " & Oberfläche.Variablen.DRP_Eingabe.Druck_Bezug & " rho " & Oberfläche.Variablen.DRP_Eingabe.Dichte_bezug)
+        For Each b As ToolBarButton In f.ToolBar2.Buttons
+            If b.ToolTipText = modell Then GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar2, New Object() {New ToolBarButtonClickEventArgs(b)})
+        Next
+        Dim q As TextBox = If(gas, f.IB_Qmax_gas, f.IB_Qmax_fl)
+        Dim einh As ComboBox = If(gas, f.CB_DF_Einheit_gas, f.CB_DF_Einheit_fl)
+        einh.Text = einheit
+        q.Text = qmax
+        Fire(q, "LostFocus")
+        If gas Then f.Prüfbutton_gas.PerformClick() Else f.prüfbutton_fl.PerformClick()
+        If rohr <> "" Then f.CB_Messrohrtyp.Text = rohr
         f.BT_Berechnen.PerformClick()
-        Dump(f)
-        If Environment.GetEnvironmentVariable("PC") <> "1" Then Return
+    End Sub
+
+    ' Picks the first list entry as a click does.
+    Friend Shared Sub Wählen(ByVal f As Oberfläche.Form1)
         f.LIST_Auswahl.Items(0).Focused = True
         f.LIST_Auswahl.Items(0).Selected = True
-        Console.WriteLine("BTMC " & f.BT_Modell_Code.Enabled & " [" & Oberfläche.Variablen.DRP_Eingabe.Auswahl_Anzeigestring & "] " & (f.LIST_Auswahl.FocusedItem Is Nothing) & " " & f.LIST_Auswahl.Items(0).ToString)
-        f.BT_Modell_Code.PerformClick()
-        Code(f)
-        f.AW_Nennweite.SelectedIndex = f.AW_Nennweite.Items.Count - 1
-        Code(f)
-        If f.AW_Anzeigeteil.Visible Then f.AW_Anzeigeteil.SelectedIndex = f.AW_Anzeigeteil.Items.Count - 1
-        Code(f)
     End Sub
 
-    Shared Sub Code(ByVal f As Oberfläche.Form1)
-        Console.WriteLine("CODE " & f.ANZ_Modellcode.Text)
-        For Each c As ComboBox In New ComboBox() {f.AW_Nennweite, f.AW_Prozessanschluss, f.AW_Anzeigeteil, f.AW_Gehäuse, f.AW_HIAUS, f.AW_Geräteausf, f.AW_Anschluss, f.AW_Armatur, f.AW_Skalenausf}
-            Dim l As New List(Of String)
-            For Each o As Object In c.Items : l.Add(o.ToString) : Next
-            Console.WriteLine("  " & c.Name & " [" & c.Text & "] " & c.Visible & " {" & String.Join("|", l) & "}")
-        Next
-        For Each o As Object In f.LB_Gerätedaten.Items : Console.WriteLine("  LB " & o.ToString) : Next
+    Public Shared Sub Air(ByVal f As Oberfläche.Form1)
+        Rechnen(f, "RAMC", True, "m³/h", "10")
+        Assert.Equal(1, f.LIST_Auswahl.Items.Count)
+        Assert.StartsWith("RAMC M2", f.LIST_Auswahl.Items(0).Text)
+        f.Auswahl_alle.PerformClick()
+        Assert.True(f.LIST_Auswahl.Items.Count >= 2)
+        Wählen(f)
+        Assert.True(f.BT_Modell_Code.Enabled)
+        Dim b As Object = Oberfläche.Variablen.DRP_Berechnung
+        Assert.True(b.SKAW < 10 And 10 < b.SKEW And b.SKEW < 16, b.SKAW & " - " & b.SKEW)
+        Assert.True(b.Teiler > 0 And b.Druckverlust > 0)
+
+        f.IB_Qmax_gas.Text = "25"
+        Fire(f.IB_Qmax_gas, "LostFocus")
+        f.Prüfbutton_gas.PerformClick()
+        f.BT_Berechnen.PerformClick()
+        Assert.StartsWith("RAMC M3", f.LIST_Auswahl.Items(0).Text)
+    End Sub
+
+    Public Shared Sub Water(ByVal f As Oberfläche.Form1)
+        Rechnen(f, "RAMC", False, "l/min", "5")
+        Assert.Equal(1, f.LIST_Auswahl.Items.Count)
+        Assert.Contains("l/min", f.LIST_Auswahl.Items(0).Text)
+        Assert.True(Oberfläche.Variablen.DataTable_Anzeige.Rows.Count >= 2)
+        Wählen(f)
+        Dim b As Object = Oberfläche.Variablen.DRP_Berechnung
+        Assert.True(b.SKAW < 5 And 5 < b.SKEW And b.SKEW < 8, b.SKAW & " - " & b.SKEW)
+    End Sub
+
+    Public Shared Sub TooLarge(ByVal f As Oberfläche.Form1)
+        Rechnen(f, "RAMC", True, "m³/h", "1000")
+        Assert.StartsWith("RAMC M3", f.LIST_Auswahl.Items(0).Text)
+        Wählen(f)
+        Assert.False(f.BT_Modell_Code.Enabled)
     End Sub
 End Class

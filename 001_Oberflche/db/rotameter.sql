@@ -286,7 +286,10 @@ INSERT INTO Modell_GR_A (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennw
 INSERT INTO Modell_GG (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
 (1,0,4,2,1,3,1,1,1,1,0,0.0,0,0),
 (2,0,5,2,2,3,1,1,1,1,0,0.0,0,0),
-(3,0,6,2,3,3,1,1,1,1,0,0.0,0,0);
+(3,0,6,2,3,3,1,1,1,1,0,0.0,0,0),
+(4,0,4,2,2,2,4,4,1,0,0,0.0,0,0),
+(5,0,5,2,3,2,4,4,1,0,0,0.0,0,0),
+(6,0,6,2,4,2,4,4,1,0,0,0.0,0,0);
 INSERT INTO Modell_GH (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
 (1,0,4,2,1,3,1,1,1,1,0,0.0,0,0),
 (2,0,5,2,2,3,1,1,1,1,0,0.0,0,0),
@@ -332,6 +335,7 @@ INSERT INTO KN06 WITH RECURSIVE p(n) AS (SELECT 1 UNION ALL SELECT n+1 FROM p WH
 INSERT INTO KN07 WITH RECURSIVE p(n) AS (SELECT 1 UNION ALL SELECT n+1 FROM p WHERE n<42) SELECT n, 1+0.05*(n-1), a/(1e0+1/3e3), a/(1e0+2/3e3), a/(1e0+4/3e3), a/(1e0+6/3e3), a/(1e0+8/3e3), a/(1e0+10/3e3), a/(1e0+12/3e3), a/(1e0+16/3e3), a/(1e0+20/3e3), a/(1e0+25/3e3), a/(1e0+30/3e3), a/(1e0+40/3e3), a/(1e0+50/3e3), a/(1e0+60/3e3), a/(1e0+80/3e3), a/(1e0+100/3e3), a/(1e0+120/3e3), a/(1e0+160/3e3), a/(1e0+200/3e3), a/(1e0+250/3e3), a/(1e0+300/3e3), a/(1e0+400/3e3), a/(1e0+500/3e3), a/(1e0+600/3e3), a/(1e0+800/3e3), a/(1e0+1000/3e3), a/(1e0+1200/3e3), a/(1e0+1600/3e3), a/(1e0+2000/3e3), a/(1e0+2500/3e3), a/(1e0+3000/3e3), a/(1e0+4000/3e3), a/(1e0+5000/3e3), a/(1e0+6000/3e3), a/(1e0+8000/3e3), a/(1e0+12000/3e3) FROM (SELECT n, (5e-2+2e-2*(n-1))*0.75 AS a FROM p) x;
 INSERT INTO KN08 WITH RECURSIVE p(n) AS (SELECT 1 UNION ALL SELECT n+1 FROM p WHERE n<42) SELECT n, 1+0.05*(n-1), a/(1e0+1/3e3), a/(1e0+2/3e3), a/(1e0+4/3e3), a/(1e0+6/3e3), a/(1e0+8/3e3), a/(1e0+10/3e3), a/(1e0+12/3e3), a/(1e0+16/3e3), a/(1e0+20/3e3), a/(1e0+25/3e3), a/(1e0+30/3e3), a/(1e0+40/3e3), a/(1e0+50/3e3), a/(1e0+60/3e3), a/(1e0+80/3e3), a/(1e0+100/3e3), a/(1e0+120/3e3), a/(1e0+160/3e3), a/(1e0+200/3e3), a/(1e0+250/3e3), a/(1e0+300/3e3), a/(1e0+400/3e3), a/(1e0+500/3e3), a/(1e0+600/3e3), a/(1e0+800/3e3), a/(1e0+1000/3e3), a/(1e0+1200/3e3), a/(1e0+1600/3e3), a/(1e0+2000/3e3), a/(1e0+2500/3e3), a/(1e0+3000/3e3), a/(1e0+4000/3e3), a/(1e0+5000/3e3), a/(1e0+6000/3e3), a/(1e0+8000/3e3), a/(1e0+12000/3e3) FROM (SELECT n, (5e-2+2e-2*(n-1))*0.7 AS a FROM p) x;
 INSERT INTO KN09 WITH RECURSIVE p(n) AS (SELECT 1 UNION ALL SELECT n+1 FROM p WHERE n<42) SELECT n, 1+0.05*(n-1), a/(1e0+1/3e3), a/(1e0+2/3e3), a/(1e0+4/3e3), a/(1e0+6/3e3), a/(1e0+8/3e3), a/(1e0+10/3e3), a/(1e0+12/3e3), a/(1e0+16/3e3), a/(1e0+20/3e3), a/(1e0+25/3e3), a/(1e0+30/3e3), a/(1e0+40/3e3), a/(1e0+50/3e3), a/(1e0+60/3e3), a/(1e0+80/3e3), a/(1e0+100/3e3), a/(1e0+120/3e3), a/(1e0+160/3e3), a/(1e0+200/3e3), a/(1e0+250/3e3), a/(1e0+300/3e3), a/(1e0+400/3e3), a/(1e0+500/3e3), a/(1e0+600/3e3), a/(1e0+800/3e3), a/(1e0+1000/3e3), a/(1e0+1200/3e3), a/(1e0+1600/3e3), a/(1e0+2000/3e3), a/(1e0+2500/3e3), a/(1e0+3000/3e3), a/(1e0+4000/3e3), a/(1e0+5000/3e3), a/(1e0+6000/3e3), a/(1e0+8000/3e3), a/(1e0+12000/3e3) FROM (SELECT n, (5e-2+2e-2*(n-1))*0.65 AS a FROM p) x;
+-- 8: every device's scale ends above the flow band (SKT_Typ 1), 9: below it (SKT_Typ 2)
 CREATE TABLE Meldungen (Nr_meldung INT PRIMARY KEY, Text_D_1 VARCHAR(255), Text_D_2 VARCHAR(255), Text_E_1 VARCHAR(255), Text_E_2 VARCHAR(255), Text_F_1 VARCHAR(255), Text_F_2 VARCHAR(255));
 INSERT INTO Meldungen VALUES
 (1,'Temperatur außerhalb der Mediendaten (#1 bis #2 °C)',NULL,'temperature outside the fluid data (#1 to #2 °C)',NULL,'température hors des données du fluide (#1 à #2 °C)',NULL),
@@ -341,8 +345,8 @@ INSERT INTO Meldungen VALUES
 (5,'Viskosität über der Modellgrenze #1 mPas',NULL,'viscosity above the model limit #1 mPas',NULL,'viscosité au-dessus de la limite du modèle #1 mPas',NULL),
 (6,'Viskosität: zu viele Stellen',NULL,'viscosity: too many digits',NULL,'viscosité : trop de chiffres',NULL),
 (7,'Dichte: zu viele Stellen',NULL,'density: too many digits',NULL,'masse volumique : trop de chiffres',NULL),
-(8,'Durchfluss zu groß für diesen Messbereich','kleineren Qmax oder anderes Modell wählen','flow too high for this range','choose a smaller Qmax or another model','débit trop élevé pour cette échelle','choisir un Qmax plus petit ou un autre modèle'),
-(9,'Durchfluss zu klein für diesen Messbereich','größeren Qmax oder anderes Modell wählen','flow too low for this range','choose a larger Qmax or another model','débit trop faible pour cette échelle','choisir un Qmax plus grand ou un autre modèle'),
+(8,'Durchfluss zu klein für diesen Messbereich','größeren Qmax oder anderes Modell wählen','flow too low for this range','choose a larger Qmax or another model','débit trop faible pour cette échelle','choisir un Qmax plus grand ou un autre modèle'),
+(9,'Durchfluss zu groß für diesen Messbereich','kleineren Qmax oder anderes Modell wählen','flow too high for this range','choose a smaller Qmax or another model','débit trop élevé pour cette échelle','choisir un Qmax plus petit ou un autre modèle'),
 (10,'Dichte außerhalb des Modellbereichs #1 bis #2 g/cm³',NULL,'density outside the model range #1 to #2 g/cm³',NULL,'masse volumique hors de la plage du modèle #1 à #2 g/cm³',NULL),
 (11,'Kein Durchfluss angegeben',NULL,'no flow given',NULL,'aucun débit indiqué',NULL),
 (12,'Viskosität zu hoch',NULL,'viscosity too high',NULL,'viscosité trop élevée',NULL),

@@ -1,0 +1,55 @@
+' Model code (J8): option lists and the order code follow the choices for a picked device (issue 9).
+Public Class ModelCodeTests
+    <Fact>
+    Public Sub MetalCodeFollowsChoices()
+        Pass("ModelCodeTests.Metal")
+    End Sub
+
+    <Fact>
+    Public Sub GlassCodeFollowsChoices()
+        Pass("ModelCodeTests.Glass")
+    End Sub
+
+    Shared Function Liste(ByVal c As ComboBox) As String
+        Return String.Join("|", c.Items.Cast(Of Object).Select(Function(o) o.ToString))
+    End Function
+
+    Public Shared Sub Metal(ByVal f As Oberfläche.Form1)
+        SizingTests.Rechnen(f, "RAMC", True, "m³/h", "10")
+        SizingTests.Wählen(f)
+        f.BT_Modell_Code.PerformClick()
+        ' model, size, connection, tube+float, display part, housing, output
+        Assert.Equal("RAMC25F4M2M2GA0ALN", f.ANZ_Modellcode.Text)
+        Assert.StartsWith("Q 2.5", f.LB_Gerätedaten.Items(0).ToString.Replace(",", "."))
+
+        f.AW_Nennweite.Text = "DN40"
+        Assert.Equal("RAMC40F4M2M2GA0ALN", f.ANZ_Modellcode.Text)
+        Assert.Equal("Flansch PN40|Schlauchanschluss PN10", Liste(f.AW_Prozessanschluss))
+        f.AW_Prozessanschluss.Text = "Schlauchanschluss PN10"
+        Assert.Equal("RAMC40S1M2M2GA0ALN", f.ANZ_Modellcode.Text)
+        f.AW_Anzeigeteil.Text = "Elektronik 4-20 mA"
+        Assert.Equal("24 V DC, 4-20 mA", Liste(f.AW_HIAUS))
+        Assert.Equal("RAMC40S1M2M2GE0ALE", f.ANZ_Modellcode.Text)
+        f.B_Merker_ModelCode.PerformClick()
+        Assert.Equal("RAMC40S1M2M2GE0ALE", Clipboard.GetText())
+
+        ' QK codes carry the drawing number.
+        Oberfläche.Variablen.DRP_Eingabe.Modell = "QK"
+        f.T_Zeichnung1.Text = "811"
+        f.T_Zeichnung2.Text = "4711"
+        Assert.EndsWith("-8114711", f.ANZ_Modellcode.Text)
+    End Sub
+
+    Public Shared Sub Glass(ByVal f As Oberfläche.Form1)
+        SizingTests.Rechnen(f, "RAGG", False, "l/min", "5", "G")
+        SizingTests.Wählen(f)
+        f.BT_Modell_Code.PerformClick()
+        ' model, size, connection, connection-fitting material, version, tube, scale, float
+        Assert.Equal("RAGG15S1SS-SSNG2DG2F", f.ANZ_Modellcode.Text)
+        f.AW_Nennweite.Text = "DN25"
+        Assert.Equal("Innengewinde PN16", Liste(f.AW_Prozessanschluss))
+        Assert.Equal("RAGG25G6PV-PVNG2DG2F", f.ANZ_Modellcode.Text)
+        f.AW_Skalenausf.Text = "Prozentskala"
+        Assert.Equal("RAGG25G6PV-PVNG2PG2F", f.ANZ_Modellcode.Text)
+    End Sub
+End Class
