@@ -136,6 +136,9 @@ Partial Public Class Form1
                 LB_Dichte_gas_IN_EINH.Visible = True
                 T_Zustand.Visible = True
             Else
+                ' Mono keeps a list position past the end of the filtered view and then throws on
+                ' the next selection, so the first row (in both lists) is chosen before filtering.
+                CB_Bezug_gas.SelectedIndex = 0
                 Dataview_Bezug.RowFilter = "Flüssigkeiten=true"
                 CB_Bezug_gas.DataSource = Dataview_Bezug
                 CB_Bezug_gas.SelectedIndex = 0
@@ -234,11 +237,12 @@ Partial Public Class Form1
         ' 'G' rows fill the gas list and 'F' rows the liquid list.
         Dataview_Medium.RowFilter = "Aggregatzustand ='G'"
         Dataview_Medium.Sort = sort_medium
-        CB_Medium_gas.DataSource = Dataview_Medium
-
+        ' DisplayMember before DataSource: Mono changes the shown name for a later DisplayMember
+        ' without raising TextChanged, which copies the name into TXT_Medium_GAS.
         If Sprache = 0 Then CB_Medium_gas.DisplayMember = "Bezeichnung_D"
         If Sprache = 1 Then CB_Medium_gas.DisplayMember = "Bezeichnung_E"
         If Sprache = 2 Then CB_Medium_gas.DisplayMember = "Bezeichnung_F"
+        CB_Medium_gas.DataSource = Dataview_Medium
 
         Dataview_Medium_FL.RowFilter = "Aggregatzustand ='F'"
         Dataview_Medium_FL.Sort = sort_medium
