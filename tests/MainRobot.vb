@@ -29,7 +29,8 @@ Module MainRobot
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms
+        ' The newest box first: a box shown while another waits is the one in front.
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse()
             Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             If text IsNot Nothing AndAlso f.Visible Then
                 Console.WriteLine("BOX " & CStr(text.GetValue(f)).Replace(vbCrLf, " | ").Replace(vbLf, " | "))
@@ -42,6 +43,11 @@ Module MainRobot
         Next
         If started OrElse Not shown Then Return
         started = True
+        window.BeginInvoke(New MethodInvoker(AddressOf RunScenario))
+    End Sub
+
+    ' From the message queue, not inside Tick, so that Tick still answers the boxes it shows.
+    Private Sub RunScenario()
         Dim code As Integer = 0
         Try
             scenario.Invoke(Nothing, New Object() {window})
