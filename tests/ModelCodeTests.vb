@@ -19,19 +19,19 @@ Public Class ModelCodeTests
         SizingTests.Wählen(f)
         f.BT_Modell_Code.PerformClick()
         ' model, size, connection, tube+float, display part, housing, output
-        Assert.Equal("RAMC25F4M2M2GA0ALN", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAMC15F4M1M1KA0ALN", f.ANZ_Modellcode.Text)
         Assert.StartsWith("Q 2.5", f.LB_Gerätedaten.Items(0).ToString.Replace(",", "."))
 
-        f.AW_Nennweite.Text = "DN40"
-        Assert.Equal("RAMC40F4M2M2GA0ALN", f.ANZ_Modellcode.Text)
+        f.AW_Nennweite.Text = "DN25"
+        Assert.Equal("RAMC25F4M1M1KA0ALN", f.ANZ_Modellcode.Text)
         Assert.Equal("Flansch PN40|Schlauchanschluss PN10", Liste(f.AW_Prozessanschluss))
         f.AW_Prozessanschluss.Text = "Schlauchanschluss PN10"
-        Assert.Equal("RAMC40S1M2M2GA0ALN", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAMC25S1M1M1KA0ALN", f.ANZ_Modellcode.Text)
         f.AW_Anzeigeteil.Text = "Elektronik 4-20 mA"
         Assert.Equal("24 V DC, 4-20 mA", Liste(f.AW_HIAUS))
-        Assert.Equal("RAMC40S1M2M2GE0ALE", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAMC25S1M1M1KE0ALE", f.ANZ_Modellcode.Text)
         f.B_Merker_ModelCode.PerformClick()
-        Assert.Equal("RAMC40S1M2M2GE0ALE", Clipboard.GetText())
+        Assert.Equal("RAMC25S1M1M1KE0ALE", Clipboard.GetText())
 
         ' QK codes carry the drawing number.
         Oberfläche.Variablen.DRP_Eingabe.Modell = "QK"

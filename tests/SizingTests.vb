@@ -41,20 +41,20 @@ Public Class SizingTests
     Public Shared Sub Air(ByVal f As Oberfläche.Form1)
         Rechnen(f, "RAMC", True, "m³/h", "10")
         Assert.Equal(1, f.LIST_Auswahl.Items.Count)
-        Assert.StartsWith("RAMC M2", f.LIST_Auswahl.Items(0).Text)
+        Assert.StartsWith("RAMC M1", f.LIST_Auswahl.Items(0).Text)
         f.Auswahl_alle.PerformClick()
         Assert.True(f.LIST_Auswahl.Items.Count >= 2)
         Wählen(f)
         Assert.True(f.BT_Modell_Code.Enabled)
         Dim b As Object = Oberfläche.Variablen.DRP_Berechnung
-        Assert.True(b.SKAW < 10 And 10 < b.SKEW And b.SKEW < 16, b.SKAW & " - " & b.SKEW)
+        Assert.True(b.SKAW < 10 And 10 < b.SKEW And b.SKEW < 25, b.SKAW & " - " & b.SKEW)
         Assert.True(b.Teiler > 0 And b.Druckverlust > 0)
 
         f.IB_Qmax_gas.Text = "25"
         Fire(f.IB_Qmax_gas, "LostFocus")
         f.Prüfbutton_gas.PerformClick()
         f.BT_Berechnen.PerformClick()
-        Assert.StartsWith("RAMC M3", f.LIST_Auswahl.Items(0).Text)
+        Assert.StartsWith("RAMC M2", f.LIST_Auswahl.Items(0).Text)
     End Sub
 
     Public Shared Sub Water(ByVal f As Oberfläche.Form1)
@@ -64,7 +64,7 @@ Public Class SizingTests
         Assert.True(Oberfläche.Variablen.DataTable_Anzeige.Rows.Count >= 2)
         Wählen(f)
         Dim b As Object = Oberfläche.Variablen.DRP_Berechnung
-        Assert.True(b.SKAW < 5 And 5 < b.SKEW And b.SKEW < 8, b.SKAW & " - " & b.SKEW)
+        Assert.True(b.SKAW < 5 And 5 < b.SKEW And b.SKEW < 12.5, b.SKAW & " - " & b.SKEW)
     End Sub
 
     Public Shared Sub TooLarge(ByVal f As Oberfläche.Form1)

@@ -149,10 +149,11 @@ INSERT INTO MR_SWK_Komb_A VALUES
 (24,24,6,2,2,-99.0,1,0,207.363,1155.305,36.0);
 CREATE TABLE MB_Messstoff (ID INT PRIMARY KEY, Bezeichnung VARCHAR(30), Temperatur DOUBLE, Druck DOUBLE, Dichte DOUBLE, Viskosität DOUBLE);
 INSERT INTO MB_Messstoff VALUES (1,'Luft',20,1.013,0.001205,0.01813),(2,'Wasser',20,1.013,0.9982,1.002);
--- one row per tube type; Q0..Q4 scale bands (one decade), SKTF scale division per band
+-- one row per tube type; Q0..Q4 scale bands (one decade), SKTF scale division per band; a device fits when its scale
+-- end lies in Qmax*FQ1_unten..Qmax*FQ1_oben (every band of 1:2.5 holds at least two of the devices)
 CREATE TABLE Skalenbereich (ID INT PRIMARY KEY, Nr_Messr_Typ INT, F_oben DOUBLE, F_unten DOUBLE, FQ1_oben DOUBLE, FQ1_unten DOUBLE, Q0 DOUBLE, Q1 DOUBLE, Q2 DOUBLE, Q3 DOUBLE, Q4 DOUBLE,
  Design1 DOUBLE, Design2 DOUBLE, Design3 DOUBLE, Design4 DOUBLE, SKTF1 DOUBLE, SKTF2 DOUBLE, SKTF3 DOUBLE, SKTF4 DOUBLE);
-INSERT INTO Skalenbereich VALUES (1,1,1,1,1.6,1,1,1.6,2.5,4,10,1,2,3,4,0.05,0.1,0.1,0.2),(2,2,1,1,1.6,1,1,1.6,2.5,4,10,1,2,3,4,0.05,0.1,0.1,0.2);
+INSERT INTO Skalenbereich VALUES (1,1,1,1,2.5,1,1,1.6,2.5,4,10,1,2,3,4,0.05,0.1,0.1,0.2),(2,2,1,1,2.5,1,1,1.6,2.5,4,10,1,2,3,4,0.05,0.1,0.1,0.2);
 -- float materials allowed per model (Nr_Modell = Modelle.ID) and phase, with the model's density (g/cm³) and viscosity (mPas) limits
 CREATE TABLE Ausw_gas (ID INT PRIMARY KEY, Nr_Modell INT, Nr_SWK_Werkstoff INT, min_Dichte DOUBLE, max_Dichte DOUBLE, max_Viskositaet DOUBLE);
 INSERT INTO Ausw_gas VALUES (1,1,1,0.0005,0.05,1),(2,2,1,0.0005,0.05,1),(3,3,1,0.0005,0.05,1),(4,4,2,0.0005,0.05,1),(5,5,2,0.0005,0.05,1),(6,6,2,0.0005,0.05,1),
