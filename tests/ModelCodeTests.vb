@@ -15,7 +15,7 @@ Public Class ModelCodeTests
     End Function
 
     Public Shared Sub Metal(ByVal f As Oberfläche.Form1)
-        SizingTests.Rechnen(f, "RAMC", True, "m³/h", "10")
+        SizingTests.Rechnen(f, "RAMC", True, "Nm³/h", "10")
         SizingTests.Wählen(f)
         f.BT_Modell_Code.PerformClick()
         ' model, size, connection, tube+float, display part, housing, output
@@ -41,7 +41,7 @@ Public Class ModelCodeTests
     End Sub
 
     Public Shared Sub Glass(ByVal f As Oberfläche.Form1)
-        SizingTests.Rechnen(f, "RAGG", False, "l/min", "5", "G")
+        SizingTests.Rechnen(f, "RAGG", False, "l/min", "5")
         SizingTests.Wählen(f)
         f.BT_Modell_Code.PerformClick()
         ' model, size, connection, connection-fitting material, version, tube, scale, float

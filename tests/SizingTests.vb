@@ -16,8 +16,8 @@ Public Class SizingTests
     End Sub
 
     ' Chooses the model on the toolbar, enters Qmax on the phase's tab, checks and calculates as a
-    ' user does; the tube type, if given, is chosen after the check.
-    Friend Shared Sub Rechnen(ByVal f As Oberfläche.Form1, ByVal modell As String, ByVal gas As Boolean, ByVal einheit As String, ByVal qmax As String, Optional ByVal rohr As String = "")
+    ' user does.
+    Friend Shared Sub Rechnen(ByVal f As Oberfläche.Form1, ByVal modell As String, ByVal gas As Boolean, ByVal einheit As String, ByVal qmax As String)
         If Not gas Then f.TabControl1.SelectedIndex = 1
         For Each b As ToolBarButton In f.ToolBar2.Buttons
             If b.ToolTipText = modell Then GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar2, New Object() {New ToolBarButtonClickEventArgs(b)})
@@ -28,7 +28,6 @@ Public Class SizingTests
         q.Text = qmax
         Fire(q, "LostFocus")
         If gas Then f.Prüfbutton_gas.PerformClick() Else f.prüfbutton_fl.PerformClick()
-        If rohr <> "" Then f.CB_Messrohrtyp.Text = rohr
         f.BT_Berechnen.PerformClick()
     End Sub
 
@@ -39,7 +38,7 @@ Public Class SizingTests
     End Sub
 
     Public Shared Sub Air(ByVal f As Oberfläche.Form1)
-        Rechnen(f, "RAMC", True, "m³/h", "10")
+        Rechnen(f, "RAMC", True, "Nm³/h", "10")
         Assert.Equal(1, f.LIST_Auswahl.Items.Count)
         Assert.StartsWith("RAMC M1", f.LIST_Auswahl.Items(0).Text)
         f.Auswahl_alle.PerformClick()
@@ -68,7 +67,7 @@ Public Class SizingTests
     End Sub
 
     Public Shared Sub TooLarge(ByVal f As Oberfläche.Form1)
-        Rechnen(f, "RAMC", True, "m³/h", "1000")
+        Rechnen(f, "RAMC", True, "Nm³/h", "1000")
         Assert.StartsWith("RAMC M3", f.LIST_Auswahl.Items(0).Text)
         Wählen(f)
         Assert.False(f.BT_Modell_Code.Enabled)
