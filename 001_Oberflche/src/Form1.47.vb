@@ -469,6 +469,8 @@ L17:
             Case "RAGG", "RAGH", "RAQN", "RAGL", "RAGK"
                 berechne_Anschluss()
                 Tabelle_Glasrohr_Anschluss_Anbinden()
+            Case "RAGR"
+                Tabelle_Glasrohre_Skalenausführung_Anbinden()
         End Select
         erzeuge_Modellcode()
     End Sub
