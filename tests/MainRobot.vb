@@ -42,6 +42,11 @@ Module MainRobot
         Next
         If started OrElse Not shown Then Return
         started = True
+        window.BeginInvoke(New MethodInvoker(AddressOf RunScenario))
+    End Sub
+
+    ' From the message queue, not inside Tick, so that Tick still answers the boxes it shows.
+    Private Sub RunScenario()
         Dim code As Integer = 0
         Try
             scenario.Invoke(Nothing, New Object() {window})
