@@ -292,6 +292,8 @@ Partial Public Class Form1
         drp_eingabe_nach_form(DRP_Eingabe.Messstoff_Gas)
 
         Sprache_anbinden()
+        ' The captions that are not bound (result pages, data sheet texts) are set here once.
+        Sprache_aktualisieren()
 
 
         Modelle_Auswählen()
