@@ -3,7 +3,8 @@ DROP DATABASE IF EXISTS Fenberix;
 CREATE DATABASE Fenberix CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
 USE Fenberix;
 CREATE TABLE TAB_Bez (ID INT PRIMARY KEY, Tab_Bez_Prog VARCHAR(50), Tab_Bez_Ind VARCHAR(50));
-INSERT INTO TAB_Bez VALUES (1,'Modelle','Modelle'),(2,'Modell_Werkst','Modell_Werkst'),(3,'Meldungen','Meldungen'),(4,'Grenzwerte','Grenzwerte'),(5,'9930055','Fenberix_Auslegung.xls');
+-- 9930055: the sizing workbook in the data folder (db), opened by the Excel buttons
+INSERT INTO TAB_Bez VALUES (1,'Modelle','Modelle'),(2,'Modell_Werkst','Modell_Werkst'),(3,'Meldungen','Meldungen'),(4,'Grenzwerte','Grenzwerte'),(5,'9930055','Fenberix_Auslegung.csv');
 CREATE TABLE Änderung (id INT PRIMARY KEY, Änderungsindex VARCHAR(20) NOT NULL, Datum DATE);
 INSERT INTO Änderung VALUES (1,'F1','2026-12-14');
 -- Innendurchmesser mm; Q_* kg/h; dichte g/cm³; V_max m/s; K pressure-loss factors; Nullpunkt kg/h; Genauigk_Dichte kg/m³; G_* %
