@@ -29,7 +29,8 @@ Module MainRobot
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms
+        ' The newest box first: a box shown while another waits is the one in front.
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse()
             Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             If text IsNot Nothing AndAlso f.Visible Then
                 Console.WriteLine("BOX " & CStr(text.GetValue(f)).Replace(vbCrLf, " | ").Replace(vbLf, " | "))
