@@ -1,5 +1,6 @@
 ' Canias order processing (J16): in tray mode (SAPAUTO=1) the timer runs Canias_RUN over the
-' waiting orders of the order table (MariaDB stand-in, canias.sql) and writes the results back.
+' waiting orders of the order table (MariaDB stand-in, canias.sql) and writes the results back;
+' Button13 appends the current calculation.
 Imports System.Data.Odbc
 
 Public Class CaniasTests
@@ -15,16 +16,27 @@ Public Class CaniasTests
 
     <Fact>
     Public Sub WaitingOrdersGetStateErrnumAndInfo()
-        Abfrage("UPDATE Auftraege SET state=0, ERRNUM=NULL, InfoToSAP=NULL WHERE iD<=3")
+        Abfrage("DELETE FROM Auftraege WHERE iD IS NULL")
+        Abfrage("UPDATE Auftraege SET state=0, ERRNUM=NULL, InfoToSAP=NULL")
         Pass("CaniasTests.Orders", "set:DUREP_V:SAPAUTO=1", "set:DUREP_V:SQL_Server=127.0.0.1", "set:DUREP_V:SQL_DB=Canias",
              "set:DUREP_V:SQL_Table=Auftraege", "set:DUREP_V:SQL_Username=canias", "set:DUREP_V:SQL_UserPW=canias")
-        Dim t As DataTable = Abfrage("SELECT iD, state, ERRNUM, InfoToSAP FROM Auftraege WHERE iD<=3 ORDER BY iD")
-        For Each r As DataRow In t.Rows
-            Console.WriteLine(String.Join(" | ", r.ItemArray))
+        Dim t As DataTable = Abfrage("SELECT iD, state, ERRNUM, InfoToSAP FROM Auftraege WHERE iD IS NOT NULL ORDER BY iD")
+        ' Fenberix gas and liquid, the refused density (Fenberix message 14), rotameter liquid and gas.
+        Dim state() As Integer = {1, 1, 2, 1, 1}
+        Dim errnum() As Integer = {0, 0, 14, 0, 0}
+        For i As Integer = 0 To 4
+            Assert.Equal(state(i), CInt(t.Rows(i)("state")))
+            Assert.Equal(errnum(i), CInt(t.Rows(i)("ERRNUM")))
+            Assert.StartsWith(If(state(i) = 1, " mscode ok  (no Messages)", " mscode not match  (incl.Messages) ( 14)"), CStr(t.Rows(i)("InfoToSAP")))
         Next
+        ' The last order's device, appended by Button13 in the legacy layout, is no waiting order.
+        t = Abfrage("SELECT MSCODE, SKALENEND, KENNFELD, state FROM Auftraege WHERE iD IS NULL")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.True(CDbl(t.Rows(0)("SKALENEND")) > 0)
+        Assert.True(IsDBNull(t.Rows(0)("state")))
     End Sub
 
-    ' The program processes the orders by itself; this only waits until none is left waiting.
+    ' The program processes the orders by itself; this waits until none is left waiting.
     Public Shared Sub Orders(ByVal f As Oberfläche.Form1)
         Assert.True(Oberfläche.Variablen.Canias_Betrieb)
         Dim ende As Date = Now.AddSeconds(60)
@@ -32,6 +44,6 @@ Public Class CaniasTests
             Application.DoEvents()
             Threading.Thread.Sleep(100)
         Loop
-        Console.WriteLine(f.canias_Info.Text)
+        Fire(f.Button13, "Click")
     End Sub
 End Class
