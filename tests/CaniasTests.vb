@@ -1,6 +1,6 @@
 ' Canias order processing (J16): in tray mode (SAPAUTO=1) the timer runs Canias_RUN over the
 ' waiting orders of the order table (MariaDB stand-in, canias.sql) and writes the results back;
-' Button13 appends the current calculation.
+' Button13 appends the current calculation; the tray menu.
 Imports System.Data.Odbc
 
 Public Class CaniasTests
@@ -45,5 +45,13 @@ Public Class CaniasTests
             Threading.Thread.Sleep(100)
         Loop
         Fire(f.Button13, "Click")
+        ' Tray menu: hide, show; closing the window keeps it running until the menu's exit.
+        f.MenuItem20.PerformClick()
+        Assert.False(f.Visible)
+        f.MenuItem18.PerformClick()
+        f.Close()
+        Assert.True(f.Visible)
+        f.MenuItem23.PerformClick()
+        Assert.False(f.NotifyIcon1.Visible)
     End Sub
 End Class
