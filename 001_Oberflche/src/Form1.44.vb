@@ -33,7 +33,7 @@ Partial Public Class Form1
         add_Text_CR(DRP_Eingabe.DBE_Kunde)
 
         'Projekt
-        add_Text(DRP_Eingabe.DBL_Kunde)
+        add_Text(DRP_Eingabe.DBL_tag)
         add_Text_CR(DRP_Eingabe.DBE_tag)
         add_Text_CR("")
 
