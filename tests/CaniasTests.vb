@@ -21,18 +21,21 @@ Public Class CaniasTests
         Pass("CaniasTests.Orders", "set:DUREP_V:SAPAUTO=1", "set:DUREP_V:SQL_Server=127.0.0.1", "set:DUREP_V:SQL_DB=Canias",
              "set:DUREP_V:SQL_Table=Auftraege", "set:DUREP_V:SQL_Username=canias", "set:DUREP_V:SQL_UserPW=canias")
         Dim t As DataTable = Abfrage("SELECT iD, state, ERRNUM, InfoToSAP FROM Auftraege WHERE iD IS NOT NULL ORDER BY iD")
-        ' Fenberix gas and liquid, the refused density (Fenberix message 14), rotameter liquid and gas.
-        Dim state() As Integer = {1, 1, 2, 1, 1}
-        Dim errnum() As Integer = {0, 0, 14, 0, 0}
-        For i As Integer = 0 To 4
+        ' Fenberix gas and liquid, a density no Fenberix meter takes (message 14), a rotameter flow
+        ' above every device (98).
+        Dim state() As Integer = {1, 1, 2, 2}
+        Dim errnum() As Integer = {0, 0, 14, 98}
+        Dim info() As String = {" mscode ok  (no Messages)", " mscode ok  (no Messages)", " mscode not match  (incl.Messages) ( 14)", " mscode not match  (incl.Messages) DF too high"}
+        For i As Integer = 0 To 3
             Assert.Equal(state(i), CInt(t.Rows(i)("state")))
             Assert.Equal(errnum(i), CInt(t.Rows(i)("ERRNUM")))
-            Assert.StartsWith(If(state(i) = 1, " mscode ok  (no Messages)", " mscode not match  (incl.Messages) ( 14)"), CStr(t.Rows(i)("InfoToSAP")))
+            Assert.StartsWith(info(i), CStr(t.Rows(i)("InfoToSAP")))
         Next
-        ' The last order's device, appended by Button13 in the legacy layout, is no waiting order.
-        t = Abfrage("SELECT MSCODE, SKALENEND, KENNFELD, state FROM Auftraege WHERE iD IS NULL")
+        ' The current (last order's) values, appended by Button13 in the legacy layout: no waiting order.
+        t = Abfrage("SELECT MEDIUM, TEMP, SKALENEND, state FROM Auftraege WHERE iD IS NULL")
         Assert.Equal(1, t.Rows.Count)
-        Assert.True(CDbl(t.Rows(0)("SKALENEND")) > 0)
+        Assert.Equal("Wasser", CStr(t.Rows(0)("MEDIUM")))
+        Assert.Equal(20.0, CDbl(t.Rows(0)("TEMP")))
         Assert.True(IsDBNull(t.Rows(0)("state")))
     End Sub
 

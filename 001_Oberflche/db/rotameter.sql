@@ -83,12 +83,11 @@ INSERT INTO Werkstoff_A VALUES (1,'SS','1.4404','Edelstahl 1.4404','stainless st
 (2,'TI','1.4571','Edelstahl 1.4571','stainless steel 316Ti','acier inox 316Ti',-80,400,16.5,2),(3,'GL','Borosilikatglas','Borosilikatglas','borosilicate glass','verre borosilicaté',-20,200,3.3,3),
 (4,'PV','PVDF','PVDF','PVDF','PVDF',-20,120,120,4),(5,'AL','Aluminium','Aluminium','aluminium','aluminium',-50,200,23,5);
 -- MB_Anfang/MB_Ende: scale start/end height (mm); Maximaldruck bar
--- metal tube codes begin with their material code (SS), as the RAMC MS code reads it at positions 10-11
 CREATE TABLE Messrohre_A (ID INT PRIMARY KEY, Nr_Messr_Typ INT, Nr_R_Werkstoff INT, MB_Anfang DOUBLE, MB_Ende DOUBLE, Maximaldruck DOUBLE, MR_Code VARCHAR(10));
 INSERT INTO Messrohre_A VALUES
-(1,1,1,10.0,100.0,40.0,'SS1'),
-(2,1,1,10.0,100.0,40.0,'SS2'),
-(3,1,1,10.0,100.0,40.0,'SS3'),
+(1,1,1,10.0,100.0,40.0,'M1'),
+(2,1,1,10.0,100.0,40.0,'M2'),
+(3,1,1,10.0,100.0,40.0,'M3'),
 (4,2,3,10.0,100.0,10.0,'G1'),
 (5,2,3,10.0,100.0,10.0,'G2'),
 (6,2,3,10.0,100.0,10.0,'G3');
