@@ -496,6 +496,8 @@ Partial Public Class Form1
         PrintDialog1.AllowSelection = False
         PrintDialog1.Document = PrintDocument2
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
+            ' Mono's preview leaves its own controller on the document; this one prints to the printer.
+            PrintDocument2.PrintController = New StandardPrintController
             PrintDocument2.Print()
         End If
 
