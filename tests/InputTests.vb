@@ -69,17 +69,16 @@ Public Class InputTests
     End Sub
 
     Public Shared Sub CheckPasses(ByVal f As Oberfläche.Form1)
-        For Each Modell As String In New String() {"RAGG", "RAMC"}
-            Choose(f, Modell)
-            f.Prüfbutton_gas.PerformClick()
-            Assert.True(f.TabAusgabe.Visible, Modell)
-            Assert.True(f.CB_Messrohrtyp.Items.Count > 0, Modell)
+        For Each Phase As Integer In New Integer() {0, 1}
+            f.TabControl1.SelectedIndex = Phase
+            For Each Modell As String In New String() {"RAGG", "RAMC"}
+                Choose(f, Modell)
+                If Phase = 0 Then f.Prüfbutton_gas.PerformClick() Else f.prüfbutton_fl.PerformClick()
+                Assert.True(f.TabAusgabe.Visible, Modell)
+                Assert.True(f.CB_Messrohrtyp.Items.Count > 0, Modell)
+                Assert.Equal("?", f.CB_Werkstoff.Text)
+            Next
         Next
-        f.TabControl1.SelectedIndex = 1
-        Choose(f, "RAGG")
-        f.prüfbutton_fl.PerformClick()
-        Assert.True(f.TabAusgabe.Visible)
-        Assert.Equal("?", f.CB_Werkstoff.Text)
     End Sub
 
     <Fact>
