@@ -60,6 +60,7 @@ Public Class InputTests
         Assert.True(f.PictureBox1.Visible)
         Choose(f, "RAGG")
         Assert.Equal("RAGG", Oberfläche.Variablen.DRP_Eingabe.Modell)
+        Assert.True(f.ToolBar2.Buttons(9).Enabled, "?")
     End Sub
 
     <Fact>

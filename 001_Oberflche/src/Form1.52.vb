@@ -49,7 +49,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Offers the models that fit the current phase (Messstoff_Gas), fills Button_nr with the
     ''' picture of each start button and menu model, and clears a chosen model that does not fit
-    ''' the phase. The buttons "?" (10) and Fenberix (15) always stay.
+    ''' the phase. The buttons "?", 10 and Fenberix (15) always stay.
     ''' </summary>
     Private Sub Modelle_Auswählen()
         Dim i As Integer
@@ -58,7 +58,7 @@ Partial Public Class Form1
         For i = 0 To ToolBar2.Buttons.Count - 1
             Knopf = ToolBar2.Buttons(i)
             Button_nr(i) = Knopf.ImageIndex
-            If Knopf.ToolTipText <> "" And Knopf.ImageIndex <> 10 And Knopf.ImageIndex <> 15 Then
+            If Knopf.ToolTipText <> "" And Knopf.ToolTipText <> "?" And Knopf.ImageIndex <> 10 And Knopf.ImageIndex <> 15 Then
                 Knopf.Enabled = Modell_für_Phase(Knopf.ToolTipText, DRP_Eingabe.Messstoff_Gas)
             End If
         Next
