@@ -2,8 +2,8 @@
 # Starts the main program (001_Oberflche) as a user would, in the current directory (its db and
 # TEMP folders go there): built first, MONO_IOMAP=all, on a fresh Xvfb display when there is no
 # DISPLAY, inside its own mount and network namespace (only loopback), with its stand-ins: the
-# MariaDB server for the databases (001_Oberflche/db/start-db.sh, data in $DUREP_DB_DIR, default
-# /tmp/durep-db) and the CUPS printer "PDF" (stubs/printer/start-cups.sh). Arguments go to the
+# MariaDB server for the databases (001_Oberflche/db/start-db.sh, data in $DUREP_DB_DIR, default a
+# new temporary folder) and the CUPS printer "PDF" (stubs/printer/start-cups.sh). Arguments go to the
 # program (1 = rotameter only, 2 = Fenberix only, sap = Canias order mode).
 set -e
 top="$(cd "$(dirname "$0")" && pwd)"
@@ -12,8 +12,9 @@ if [ -z "$IN_MAIN_NS" ]; then
     exec env IN_MAIN_NS=1 unshare -m -n bash "$top/run-main.sh" "$@"
 fi
 ip link set lo up
+export DUREP_DB_DIR=${DUREP_DB_DIR:-$(mktemp -d)}
 pids=""
-trap 'kill $pids 2>/dev/null; [ -f "${DUREP_DB_DIR:-/tmp/durep-db}/mysqld.pid" ] && kill $(cat "${DUREP_DB_DIR:-/tmp/durep-db}/mysqld.pid")' EXIT
+trap 'kill $pids 2>/dev/null; kill $(cat "$DUREP_DB_DIR/mysqld.pid")' EXIT
 if [ -z "$DISPLAY" ]; then
     n=90
     while [ -e /tmp/.X$n-lock ]; do n=$((n + 1)); done
@@ -23,6 +24,6 @@ if [ -z "$DISPLAY" ]; then
     echo "main program on display $DISPLAY (screenshot: import -display $DISPLAY -window root shot.png)"
     sleep 1
 fi
-bash "$top/001_Oberflche/db/start-db.sh" >/dev/null
+bash "$top/001_Oberflche/db/start-db.sh" "$DUREP_DB_DIR" >/dev/null
 bash "$top/stubs/printer/start-cups.sh" >/dev/null 2>&1
 MONO_IOMAP=all mono "$top/001_Oberflche/src/bin/Debug/net48/Oberflche.exe" "$@"
