@@ -516,6 +516,80 @@ Partial Public Class Form1
         End If
         pss = Nothing
     End Sub
+    Private Sub BT_Druck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Druck.Click
+        Druck_daten_eintragen()
+        ' The Fenberix print re-points the shared dialog to PrintDocument2, so it is set back here.
+        PrintDialog1.AllowSomePages = True
+        PrintDialog1.AllowSelection = False
+        PrintDialog1.Document = PrintDocument1
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then
+            PrintDocument1.Print()
+        End If
+    End Sub
+    Private Sub BT_Preview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Preview.Click
+        Druck_daten_eintragen()
+        PrintPreviewDialog1.Text = "preview"
+        PrintPreviewDialog1.Document = PrintDocument1              'Preview definition
+        If PrintPreviewDialog1.ShowDialog() = DialogResult.OK Then
+            PrintDocument1.Print()
+        End If
+    End Sub
+    Private Sub BT_Seite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Seite.Click
+        PageSetupDialog1.Document = PrintDocument1
+        PageSetupDialog1.ShowDialog()
+    End Sub
+    Private Sub PrintPreviewDialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewDialog1.Load
+    End Sub
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        pageNr = 1
+    End Sub
+    Private Sub PrintDocument1_EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.EndPrint
+        'Zeiger Zurücksetzen
+        pageNr = -1
+    End Sub
+    ''' <summary>
+    ''' Draws the rotameter data sheet on one page: heading, logos and date as on the Fenberix
+    ''' sheet, then the caption/value lines that send_to_clipboard assembles (caption blue at x 100,
+    ''' value black at x 400; lines without a caption, such as the model code, in bold).
+    ''' </summary>
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim MyGraphics As Graphics = e.Graphics()
+        Dim myFont As New Font("arial", 16, FontStyle.Bold)
+        Dim myFont1 As New Font("arial", 12)
+        Dim myFont3 As New Font("arial", 12, FontStyle.Bold)
+        Dim myFont4 As New Font("Helvetica", 18)
+        Dim Zeilen() As String
+        Dim Teile() As String
+        Dim i As Integer
+        Dim y As Integer = 150
+
+        MyGraphics.DrawImage(Rota.Images(0), 100, 60, 64, 50)
+        MyGraphics.DrawImage(welbetor.Images(0), 590, 75, 165, 30)
+        MyGraphics.DrawString(DRP_Eingabe.DBL_Überschrift, myFont, Brushes.Black, 200, 80)
+        MyGraphics.DrawLine(Pens.Black, 100, 110, 750, 110)
+        MyGraphics.DrawString(DRP_Eingabe.DBL_Datum, myFont1, Brushes.Blue, 550, 120)
+        MyGraphics.DrawString(Now.ToShortDateString, myFont1, Brushes.Black, 650, 120)
+        MyGraphics.DrawString(DRP_Eingabe.DBL_Programmversion + "  " + DRP_Eingabe.DBE_Version, myFont1, Brushes.Blue, 100, 120)
+
+        send_to_clipboard()
+        ' The first two lines (version, date) are drawn above.
+        Zeilen = Textclip.Text.Replace(vbCr, "").Split(vbLf)
+        For i = 2 To Zeilen.Length - 1
+            Teile = Zeilen(i).Split(vbTab)
+            If Teile.Length > 1 Then
+                MyGraphics.DrawString(Teile(0), myFont1, Brushes.Blue, 100, y)
+                MyGraphics.DrawString(Teile(1), myFont1, Brushes.Black, 400, y)
+            Else
+                MyGraphics.DrawString(Zeilen(i), myFont3, Brushes.Black, 100, y)
+            End If
+            y = y + 20
+        Next
+
+        MyGraphics.DrawLine(Pens.Black, 100, 1035, 750, 1035)
+        MyGraphics.DrawString("SAMPLE FLOW – FLOW CENTER OF EXCELLENCE", myFont4, Brushes.DarkGray, 95, 1037)
+        pageNr = pageNr + 1
+        e.HasMorePages = False
+    End Sub
     Private Sub DR2_Kunde_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DR2_Kunde.TextChanged
         ' Each keystroke copies the text into DRP_Eingabe, where the page handler reads DBE_Kunde,
         ' DBE_tag and DBE_Bemerkung, so nothing needs saving before printing.

@@ -173,6 +173,66 @@ Partial Public Class Form1
         Druck_daten_eintragen()
     End Sub
 
+    Private Sub TB_DBL_Bearbeiter_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_DBL_Bearbeiter.LostFocus
+        Druck_daten_eintragen()
+    End Sub
+
+    Private Sub TB_DBL_Datenblatt_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_DBL_Datenblatt.LostFocus
+        Druck_daten_eintragen()
+    End Sub
+
+    Private Sub tb_DBL_Pos_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_DBL_Pos.LostFocus
+        Druck_daten_eintragen()
+    End Sub
+
+    Private Sub TB_DBL_stück_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_DBL_stück.LostFocus
+        Druck_daten_eintragen()
+    End Sub
+
+    Private Sub TB_DBL_OPT_BG_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_DBL_OPT_BG.LostFocus
+        Druck_daten_eintragen()
+    End Sub
+
+    Private Sub TB_DBL_opt_B0B1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_DBL_opt_B0B1.LostFocus
+        Druck_daten_eintragen()
+    End Sub
+
+    Private Sub TB_DBL_Z_Nummer_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_DBL_Z_Nummer.LostFocus
+        Druck_daten_eintragen()
+    End Sub
+
+    Private Sub TB_DBL_Bemerkung_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_DBL_Bemerkung.LostFocus
+        Druck_daten_eintragen()
+    End Sub
+
+    Private Sub TB_DBL_Optionen_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_DBL_Optionen.TextChanged
+        ' The /BG and /B0 /B1 boxes are shown while the options name them.
+        TB_DBL_OPT_BG.Visible = InStr(TB_DBL_Optionen.Text, "/BG") > 0
+        L_DBL_OPT_BG.Visible = TB_DBL_OPT_BG.Visible
+        TB_DBL_opt_B0B1.Visible = InStr(TB_DBL_Optionen.Text, "/B0") > 0 Or InStr(TB_DBL_Optionen.Text, "/B1") > 0
+        L_DBL_opt_B0B1.Visible = TB_DBL_opt_B0B1.Visible
+    End Sub
+
+    Private Sub TB_DBL_Bearbeiter_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_DBL_Bearbeiter.TextChanged
+
+    End Sub
+
+    Private Sub TB_DBL_OPT_BG_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_DBL_OPT_BG.TextChanged
+
+    End Sub
+
+    Private Sub TB_DBL_opt_B0B1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_DBL_opt_B0B1.TextChanged
+
+    End Sub
+
+    Private Sub TB_DBL_stück_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_DBL_stück.TextChanged
+
+    End Sub
+
+    Private Sub L_DBL_Optionen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles L_DBL_Optionen.Click
+
+    End Sub
+
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
     End Sub
 

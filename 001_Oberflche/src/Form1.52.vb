@@ -438,8 +438,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Takes the entries of the data sheet tab and shows the /BG and /B0 /B1 boxes the options ask
-    ''' for.
+    ''' Takes the entries of the data sheet tab into the DBE_ fields.
     ''' </summary>
     Private Sub Druck_daten_eintragen()
         DRP_Eingabe.DBE_Bearbeiter = TB_DBL_Bearbeiter.Text
@@ -447,12 +446,9 @@ Partial Public Class Form1
         DRP_Eingabe.DBE_Pos = tb_DBL_Pos.Text
         DRP_Eingabe.DBE_Stück = TB_DBL_stück.Text
         DRP_Eingabe.DBE_Optionen = TB_DBL_Optionen.Text
-        TB_DBL_OPT_BG.Visible = InStr(TB_DBL_Optionen.Text, "/BG") > 0
-        L_DBL_OPT_BG.Visible = TB_DBL_OPT_BG.Visible
-        If Not TB_DBL_OPT_BG.Visible Then TB_DBL_OPT_BG.Text = ""
-        TB_DBL_opt_B0B1.Visible = InStr(TB_DBL_Optionen.Text, "/B0") > 0 Or InStr(TB_DBL_Optionen.Text, "/B1") > 0
-        L_DBL_opt_B0B1.Visible = TB_DBL_opt_B0B1.Visible
-        If Not TB_DBL_opt_B0B1.Visible Then TB_DBL_opt_B0B1.Text = ""
+        ' TB_DBL_Optionen.TextChanged shows the boxes; an entry the options no longer ask for goes.
+        If InStr(TB_DBL_Optionen.Text, "/BG") = 0 Then TB_DBL_OPT_BG.Text = ""
+        If InStr(TB_DBL_Optionen.Text, "/B0") = 0 And InStr(TB_DBL_Optionen.Text, "/B1") = 0 Then TB_DBL_opt_B0B1.Text = ""
         DRP_Eingabe.DBE_OPT_BG = TB_DBL_OPT_BG.Text
         DRP_Eingabe.DBE_OPT_B0B1 = TB_DBL_opt_B0B1.Text
         DRP_Eingabe.DBE_Z_Nummer = TB_DBL_Z_Nummer.Text
