@@ -292,6 +292,8 @@ Partial Public Class Form1
         drp_eingabe_nach_form(DRP_Eingabe.Messstoff_Gas)
 
         Sprache_anbinden()
+        ' The data-sheet captions (DBL_*) are set only here until the language is switched.
+        Sprache_aktualisieren()
 
 
         Modelle_Auswählen()
