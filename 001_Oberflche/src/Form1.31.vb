@@ -224,7 +224,7 @@ Partial Public Class Form1
         Canias_SQL_Table = GetSetting("welbetor", "Durep_V", "SQL_Table", "")
         Canias_Sql_Username = GetSetting("welbetor", "Durep_V", "SQL_Username", "")
         Canias_SQl_UserPW = GetSetting("welbetor", "Durep_V", "SQL_UserPW", "")
-        XML_Path = GetSetting("welbetor", "Durep_V", "xmlpath", "")
+        XML_Path = GetSetting("welbetor", "Durep_V", "XMLPath", "")
 
         ' When no XML path is stored yet, it defaults to path_sap, without the trailing backslash
         ' saved under the "SAP" value, and is read back so XML_Path holds it.
@@ -232,7 +232,7 @@ Partial Public Class Form1
             SaveSetting("WELBETOR", "DUREP_V", "XMLPath", path_sap)
         End If
 
-        XML_Path = GetSetting("welbetor", "Durep_V", "xmlpath", "")
+        XML_Path = GetSetting("welbetor", "Durep_V", "XMLPath", "")
 
         Datenbanken_Anbinden()
 
