@@ -5,11 +5,17 @@ Public Class SheetTests
         Pass("SheetTests.Datenblatt")
     End Sub
 
-    ' Gas default medium, RAMC, Qmax 4000 l/h: check values, calculate, pick the first device,
+    ' Gas, default medium, RAMC, Qmax 4000 l/h: check values, calculate, pick the first device,
     ' model code, B_Weiter (data sheet).
-    Public Shared Sub Gerät_berechnen(ByVal f As Oberfläche.Form1)
+    ' The calibration house (hand = True) types its own medium with density and viscosity.
+    Public Shared Sub Gerät_berechnen(ByVal f As Oberfläche.Form1, Optional ByVal hand As Boolean = False)
         f.Button_drücken(7, "RAMC")
-        f.IB_Qmax_gas.Text = "4000" : Fire(f.IB_Qmax_gas, "LostFocus")
+        f.IB_Qmax_gas.Text = If(hand, "6000", "4000") : Fire(f.IB_Qmax_gas, "LostFocus")
+        If hand Then
+            f.TXT_Medium_GAS.Text = "Prüfgas" : Fire(f.TXT_Medium_GAS, "LostFocus")
+            f.IB_Dichte_gas.Text = "1.2" : Fire(f.IB_Dichte_gas, "LostFocus")
+            f.IB_Viskosität_gas.Text = "0.018" : Fire(f.IB_Viskosität_gas, "LostFocus")
+        End If
         f.Prüfbutton_gas.PerformClick()
         f.BT_Berechnen.PerformClick()
         Dim item As ListViewItem = f.LIST_Auswahl.Items(0)
