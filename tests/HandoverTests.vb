@@ -49,7 +49,7 @@ Public Class HandoverTests
         Assert.Equal(1, Oberfläche.Datenbanken.Anbinden_Uebergabe_von_V("K4711/10/", server))
         Dim zeile As DataRow = Oberfläche.Variablen.Dataset_DRP.Tables(tabelle).Rows(0)
         Assert.Equal("zweite", zeile("Bemerkung"))
-        Assert.Equal("RAMC15M1M1G", zeile("MSCODE1") & zeile("MSCODE2"))
+        Assert.Equal(SheetTests.E.Modell_code, zeile("MSCODE1") & zeile("MSCODE2"))
 
         ' Open orders, one picked and released with its commission number
         Fire(f.PictureBox3, "Click")

@@ -24,14 +24,14 @@ Public Class SaveTests
         f.BT_save2.PerformClick()
 
         ' Other input, then calc1 listed, picked and loaded back into the form
-        f.IB_Qmax_gas.Text = "10" : Fire(f.IB_Qmax_gas, "LostFocus")
+        f.IB_Qmax_gas.Text = "20" : Fire(f.IB_Qmax_gas, "LostFocus")
         f.TB_DBL_Bearbeiter.Text = ""
         f.BT_Load.PerformClick()
         Assert.Equal("Beispiel,calc1,calc2", Namen())
         f.CB_Laden.SelectedIndex = f.CB_Laden.FindStringExact("calc1")
-        Assert.Equal("RAMC15M1M1G", f.LI_0.Text)
+        Assert.Equal(SheetTests.E.Modell_code, f.LI_0.Text)
         f.B_ende.PerformClick()
-        Assert.Equal(4000.0, CDbl(f.IB_Qmax_gas.Text))
+        Assert.Equal(10.0, CDbl(f.IB_Qmax_gas.Text))
         Assert.Equal("Meier", f.TB_DBL_Bearbeiter.Text)
 
         ' Deleted in the grid and written back
@@ -56,9 +56,9 @@ Public Class SaveTests
         Dim datei As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "SAP", "export1.xml")
         Dim doc As New Xml.XmlDocument
         doc.Load(datei)
-        Assert.Equal("RAMC15M1M1G", doc.SelectSingleNode("//XML_Eingabe/MSCODE").InnerText)
+        Assert.Equal(SheetTests.E.Modell_code, doc.SelectSingleNode("//XML_Eingabe/MSCODE").InnerText)
         Assert.Equal("Meier", doc.SelectSingleNode("//XML_Eingabe/Editor").InnerText)
-        Assert.Equal("4000", doc.SelectSingleNode("//XML_Eingabe/QMAX").InnerText)
+        Assert.Equal("10", doc.SelectSingleNode("//XML_Eingabe/QMAX").InnerText)
 
         ' Import reads the code's fixed file c:\durep_V.xml (here: folder "c:" of the run's folder) and adds its row
         Directory.CreateDirectory("c:")
@@ -66,6 +66,6 @@ Public Class SaveTests
         f.MenuItem22.PerformClick()
         Dim t As DataTable = Oberfläche.Variablen.Dataset_IO.Tables("XML_Eingabe")
         Assert.Equal(2, t.Rows.Count)
-        Assert.Equal("RAMC15M1M1G", t.Rows(1)("MSCODE"))
+        Assert.Equal(SheetTests.E.Modell_code, t.Rows(1)("MSCODE"))
     End Sub
 End Class

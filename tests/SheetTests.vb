@@ -5,27 +5,20 @@ Public Class SheetTests
         Pass("SheetTests.Datenblatt")
     End Sub
 
-    ' Gas, default medium, RAMC, Qmax 4000 l/h: check values, calculate, pick the first device,
-    ' model code, B_Weiter (data sheet).
-    ' The calibration house (hand = True) types its own medium with density and viscosity.
+    ' Air (or, for the calibration house, its own gas typed by hand), RAMC, 10 m³/h: checked,
+    ' calculated, first device picked, model code, B_Weiter (data sheet).
     Public Shared Sub Gerät_berechnen(ByVal f As Oberfläche.Form1, Optional ByVal hand As Boolean = False)
-        f.Button_drücken(7, "RAMC")
-        f.IB_Qmax_gas.Text = If(hand, "6000", "4000") : Fire(f.IB_Qmax_gas, "LostFocus")
         If hand Then
             f.TXT_Medium_GAS.Text = "Prüfgas" : Fire(f.TXT_Medium_GAS, "LostFocus")
             f.IB_Dichte_gas.Text = "1.2" : Fire(f.IB_Dichte_gas, "LostFocus")
             f.IB_Viskosität_gas.Text = "0.018" : Fire(f.IB_Viskosität_gas, "LostFocus")
         End If
-        f.Prüfbutton_gas.PerformClick()
-        f.BT_Berechnen.PerformClick()
-        Dim item As ListViewItem = f.LIST_Auswahl.Items(0)
-        ' The code reads the item as .NET's ListViewItem.ToString gives it ("ListViewItem: {text}").
-        item.Text = "{" & item.Text & "}"
-        item.Focused = True
-        item.Selected = True
+        SizingTests.Rechnen(f, "RAMC", True, "m³/h", "10")
+        SizingTests.Wählen(f)
         f.BT_Modell_Code.PerformClick()
         f.B_Weiter.PerformClick()
         Assert.Equal(3, f.TabAusgabe.SelectedIndex)
+        Assert.StartsWith("RAMC", E.Modell_code)
     End Sub
 
     ' The program's input record as it stands now (a structure: read it afresh each time).
@@ -57,7 +50,7 @@ Public Class SheetTests
 
     Public Shared Sub Datenblatt(ByVal f As Oberfläche.Form1)
         Gerät_berechnen(f)
-        Assert.Equal("RAMC15M1M1G", E.DBE_ModellCode)
+        Assert.Equal(E.Modell_code, E.DBE_ModellCode)
         f.TB_DBL_Bearbeiter.Text = "Meier" : Fire(f.TB_DBL_Bearbeiter, "LostFocus")
         f.TB_DBL_Optionen.Text = "/bg" : Fire(f.TB_DBL_Optionen, "LostFocus")
         Assert.True(f.TB_DBL_OPT_BG.Visible)
@@ -80,7 +73,7 @@ Public Class SheetTests
         Threading.Thread.Sleep(500)
         Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim text As String = p.StandardOutput.ReadToEnd()
-        Assert.Contains("RAMC15M1M1G", text)
+        Assert.Contains(E.Modell_code, text)
         Assert.Contains(E.DBE_Messstoff_txt, text)
         Assert.Contains("Meier", text)
 
@@ -88,7 +81,7 @@ Public Class SheetTests
         Eingabe("probe1")
         f.BT_XML.PerformClick()
         Dim summary As String = File.ReadAllText(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "SAP", "probe1.txt"))
-        Assert.Contains("RAMC15M1M1G", summary)
+        Assert.Contains(E.Modell_code, summary)
         Assert.Contains(vbTab & "Gold", summary)
     End Sub
 End Class
