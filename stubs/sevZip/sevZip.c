@@ -26,7 +26,9 @@ static void make_dirs(char *path)
     mkdir(path, 0777);
 }
 
-int32_t InitZip(char *key) { return 1; }
+/* The library's licence key is not checked here and no key is accepted: always FALSE (the
+   updater does not use the result). */
+int32_t InitZip(char *key) { return 0; }
 
 void SetLanguage(int64_t language) { }
 
