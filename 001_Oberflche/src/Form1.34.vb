@@ -265,10 +265,12 @@ Partial Public Class Form1
         CB_Formel_fl.DisplayMember = "CH_Formel"
         CB_Formel_fl.ValueMember = "CH_Formel"
 
-        CB_Bezug_gas_rel.DataSource = Dataview_Bezug_rel
+        ' DisplayMember before DataSource, as for CB_Medium_gas: the SelectedIndexChanged that the
+        ' binding raises takes the caption of the data sheet's relative density from the text.
         If Sprache = 0 Then CB_Bezug_gas_rel.DisplayMember = "Bezeichnung_D"
         If Sprache = 1 Then CB_Bezug_gas_rel.DisplayMember = "Bezeichnung_E"
         If Sprache = 2 Then CB_Bezug_gas_rel.DisplayMember = "Bezeichnung_F"
+        CB_Bezug_gas_rel.DataSource = Dataview_Bezug_rel
 
         If Fenberix_Auswahl = True Then
             Dataview_Bezug.RowFilter = "Fenberix_gas =true"
