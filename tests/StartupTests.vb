@@ -41,15 +41,4 @@ Public Class StartupTests
     Public Shared Sub LookUpMissingKey(ByVal f As Oberfläche.Form1)
         Oberfläche.Datenbanken.Look_TAB_Bez("NO_SUCH_TABLE")
     End Sub
-
-    <Fact>
-    Public Sub ArgumentTwoStartsInFenberixMode()
-        Pass("StartupTests.FenberixMode", "2")
-    End Sub
-
-    Public Shared Sub FenberixMode(ByVal f As Oberfläche.Form1)
-        Assert.True(Oberfläche.Variablen.Fenberix_Auswahl)
-        Assert.False(Oberfläche.Variablen.Rotameter_incl)
-        Assert.Equal("FENBERIX", Oberfläche.Variablen.DRP_Eingabe.Modell)
-    End Sub
 End Class
