@@ -19,19 +19,19 @@ Public Class ModelCodeTests
         SizingTests.Wählen(f)
         f.BT_Modell_Code.PerformClick()
         ' model, size, connection, tube+float, display part, housing, output
-        Assert.Equal("RAMC15F4M1M1KA0ALN", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAMC015F4SSM1M1KA0ALN", f.ANZ_Modellcode.Text)
         Assert.StartsWith("Q 2.5", f.LB_Gerätedaten.Items(0).ToString.Replace(",", "."))
 
         f.AW_Nennweite.Text = "DN25"
-        Assert.Equal("RAMC25F4M1M1KA0ALN", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAMC025F4SSM1M1KA0ALN", f.ANZ_Modellcode.Text)
         Assert.Equal("Flansch PN40|Schlauchanschluss PN10", Liste(f.AW_Prozessanschluss))
         f.AW_Prozessanschluss.Text = "Schlauchanschluss PN10"
-        Assert.Equal("RAMC25S1M1M1KA0ALN", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAMC025S1SSM1M1KA0ALN", f.ANZ_Modellcode.Text)
         f.AW_Anzeigeteil.Text = "Elektronik 4-20 mA"
         Assert.Equal("24 V DC, 4-20 mA", Liste(f.AW_HIAUS))
-        Assert.Equal("RAMC25S1M1M1KE0ALE", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAMC025S1SSM1M1KE0ALE", f.ANZ_Modellcode.Text)
         f.B_Merker_ModelCode.PerformClick()
-        Assert.Equal("RAMC25S1M1M1KE0ALE", Clipboard.GetText())
+        Assert.Equal("RAMC025S1SSM1M1KE0ALE", Clipboard.GetText())
 
         ' QK codes carry the drawing number.
         Oberfläche.Variablen.DRP_Eingabe.Modell = "QK"
@@ -45,11 +45,11 @@ Public Class ModelCodeTests
         SizingTests.Wählen(f)
         f.BT_Modell_Code.PerformClick()
         ' model, size, connection, connection-fitting material, version, tube, scale, float
-        Assert.Equal("RAGG15S1SS-SSNG2DG2F", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAGG015S1SS-SSNG2DG2F", f.ANZ_Modellcode.Text)
         f.AW_Nennweite.Text = "DN25"
         Assert.Equal("Innengewinde PN16", Liste(f.AW_Prozessanschluss))
-        Assert.Equal("RAGG25G6PV-PVNG2DG2F", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAGG025G6PV-PVNG2DG2F", f.ANZ_Modellcode.Text)
         f.AW_Skalenausf.Text = "Prozentskala"
-        Assert.Equal("RAGG25G6PV-PVNG2PG2F", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAGG025G6PV-PVNG2PG2F", f.ANZ_Modellcode.Text)
     End Sub
 End Class

@@ -40,7 +40,7 @@ Public Class SizingTests
     Public Shared Sub Air(ByVal f As Oberfläche.Form1)
         Rechnen(f, "RAMC", True, "Nm³/h", "10")
         Assert.Equal(1, f.LIST_Auswahl.Items.Count)
-        Assert.StartsWith("RAMC M1", f.LIST_Auswahl.Items(0).Text)
+        Assert.StartsWith("RAMC SSM1", f.LIST_Auswahl.Items(0).Text)
         f.Auswahl_alle.PerformClick()
         Assert.True(f.LIST_Auswahl.Items.Count >= 2)
         Wählen(f)
@@ -53,7 +53,7 @@ Public Class SizingTests
         Fire(f.IB_Qmax_gas, "LostFocus")
         f.Prüfbutton_gas.PerformClick()
         f.BT_Berechnen.PerformClick()
-        Assert.StartsWith("RAMC M2", f.LIST_Auswahl.Items(0).Text)
+        Assert.StartsWith("RAMC SSM2", f.LIST_Auswahl.Items(0).Text)
     End Sub
 
     Public Shared Sub Water(ByVal f As Oberfläche.Form1)
@@ -68,7 +68,7 @@ Public Class SizingTests
 
     Public Shared Sub TooLarge(ByVal f As Oberfläche.Form1)
         Rechnen(f, "RAMC", True, "Nm³/h", "1000")
-        Assert.StartsWith("RAMC M3", f.LIST_Auswahl.Items(0).Text)
+        Assert.StartsWith("RAMC SSM3", f.LIST_Auswahl.Items(0).Text)
         Wählen(f)
         Assert.False(f.BT_Modell_Code.Enabled)
     End Sub

@@ -82,12 +82,13 @@ CREATE TABLE Werkstoff_A (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung VARC
 INSERT INTO Werkstoff_A VALUES (1,'SS','1.4404','Edelstahl 1.4404','stainless steel 316L','acier inox 316L',-80,400,16.5,1),
 (2,'TI','1.4571','Edelstahl 1.4571','stainless steel 316Ti','acier inox 316Ti',-80,400,16.5,2),(3,'GL','Borosilikatglas','Borosilikatglas','borosilicate glass','verre borosilicaté',-20,200,3.3,3),
 (4,'PV','PVDF','PVDF','PVDF','PVDF',-20,120,120,4),(5,'AL','Aluminium','Aluminium','aluminium','aluminium',-50,200,23,5);
--- MB_Anfang/MB_Ende: scale start/end height (mm); Maximaldruck bar
+-- MB_Anfang/MB_Ende: scale start/end height (mm); Maximaldruck bar; metal tube codes begin with the material code, as the
+-- RAMC MS code holds it at 10-11 inside tube+float code at 10-16 (after model, 3-digit size code and connection)
 CREATE TABLE Messrohre_A (ID INT PRIMARY KEY, Nr_Messr_Typ INT, Nr_R_Werkstoff INT, MB_Anfang DOUBLE, MB_Ende DOUBLE, Maximaldruck DOUBLE, MR_Code VARCHAR(10));
 INSERT INTO Messrohre_A VALUES
-(1,2,1,10.0,100.0,40.0,'M1'),
-(2,2,1,10.0,100.0,40.0,'M2'),
-(3,2,1,10.0,100.0,40.0,'M3'),
+(1,2,1,10.0,100.0,40.0,'SSM1'),
+(2,2,1,10.0,100.0,40.0,'SSM2'),
+(3,2,1,10.0,100.0,40.0,'SSM3'),
 (4,1,3,10.0,100.0,10.0,'G1'),
 (5,1,3,10.0,100.0,10.0,'G2'),
 (6,1,3,10.0,100.0,10.0,'G3');
@@ -166,7 +167,7 @@ INSERT INTO Grenzwerte VALUES (1,'mc20ma',1),(2,'kd20ma',1);
 CREATE TABLE Einh_Mess_Umf (ID INT PRIMARY KEY, Bezeichnung VARCHAR(30));
 INSERT INTO Einh_Mess_Umf VALUES (1,'Betriebszustand');
 CREATE TABLE Nennweite (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung VARCHAR(30), Anzeige_reihe INT);
-INSERT INTO Nennweite VALUES (1,'10','DN10',1),(2,'15','DN15',2),(3,'25','DN25',3),(4,'40','DN40',4),(5,'50','DN50',5);
+INSERT INTO Nennweite VALUES (1,'010','DN10',1),(2,'015','DN15',2),(3,'025','DN25',3),(4,'040','DN40',4),(5,'050','DN50',5);
 -- Druck: pressure rating (bar)
 CREATE TABLE Prozessanschl (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VARCHAR(60), Bezeichnung_E VARCHAR(60), Bezeichnung_F VARCHAR(60), Anzeige_reihe INT, Druck DOUBLE);
 INSERT INTO Prozessanschl VALUES (1,'F4','Flansch PN40','flange PN40','bride PN40',1,40),(2,'G6','Innengewinde PN16','female thread PN16','taraudage PN16',2,16),
