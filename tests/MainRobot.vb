@@ -80,8 +80,12 @@ Module MainRobot
         Using p As Diagnostics.Process = Diagnostics.Process.Start(psi)
             Dim output = p.StandardOutput.ReadToEndAsync()
             If Not p.WaitForExit(120000) Then p.Kill()
-            Return output.Result
+            Start = output.Result
         End Using
+        Try
+            Directory.Delete(dir, True)
+        Catch ex As IOException
+        End Try
     End Function
 
     ' Runs the scenario in a child and fails with its output unless it passed.

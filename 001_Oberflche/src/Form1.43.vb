@@ -525,6 +525,8 @@ Partial Public Class Form1
         PrintDialog1.AllowSelection = False
         PrintDialog1.Document = PrintDocument1
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
+            ' As for PrintDocument2: after a preview Mono leaves its own controller on the document.
+            PrintDocument1.PrintController = New StandardPrintController
             PrintDocument1.Print()
         End If
     End Sub
@@ -533,6 +535,7 @@ Partial Public Class Form1
         PrintPreviewDialog1.Text = "preview"
         PrintPreviewDialog1.Document = PrintDocument1              'Preview definition
         If PrintPreviewDialog1.ShowDialog() = DialogResult.OK Then
+            PrintDocument1.PrintController = New StandardPrintController
             PrintDocument1.Print()
         End If
     End Sub

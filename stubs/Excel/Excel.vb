@@ -25,17 +25,10 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Class Workbooks
         Private ReadOnly App As Application
-        Private ReadOnly Liste As New System.Collections.Generic.List(Of Workbook)
 
         Friend Sub New(ByVal App As Application)
             Me.App = App
         End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Liste.Count
-            End Get
-        End Property
 
         Public Function Open(ByVal Filename As String, Optional ByVal UpdateLinks As Object = Nothing, Optional ByVal [ReadOnly] As Object = Nothing) As Workbook
             Dim Pfad As String = Filename
@@ -45,7 +38,6 @@ Namespace Microsoft.Office.Interop.Excel
                 Throw New COMException("'" & Filename & "' could not be found. Check the spelling of the file name, and verify that the file location is correct.", &H800A03EC)
             End If
             Dim Buch As New Workbook(Path.GetFullPath(Pfad))
-            Liste.Add(Buch)
             If App.Visible Then
                 Try
                     Process.Start(New ProcessStartInfo(Buch.FullName) With {.UseShellExecute = True})
@@ -62,11 +54,6 @@ Namespace Microsoft.Office.Interop.Excel
         Friend Sub New(ByVal FullName As String)
             Me.FullName = FullName
         End Sub
-        Public ReadOnly Property Name As String
-            Get
-                Return Path.GetFileName(FullName)
-            End Get
-        End Property
     End Class
 
     Public Class Worksheet
