@@ -1,5 +1,6 @@
 Option Strict Off
 Option Explicit On 
+Imports System.Data.OleDb
 Imports System.Data.Odbc
 Imports VB = Microsoft.VisualBasic
 Imports Excel = Microsoft.Office.Interop.Excel

@@ -1,4 +1,4 @@
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports System.data.sqlclient
 Imports Microsoft.Office.Interop
 Imports excel = Microsoft.Office.Interop.Excel

@@ -1,4 +1,4 @@
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports Microsoft.Office.Interop
 

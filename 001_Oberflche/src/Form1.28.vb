@@ -1,4 +1,4 @@
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports Microsoft.Win32
 Imports System.Windows.Forms
 Imports Microsoft.VisualBasic

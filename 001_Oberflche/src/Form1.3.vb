@@ -1,4 +1,4 @@
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports System.Threading
 Imports Oberfläche.Sherlock
 Imports System.Drawing.Printing

@@ -1,7 +1,7 @@
 Imports DataSetSherlock
 Imports Microsoft.Office.Core
 Imports Microsoft.Office
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports System.Text
 
 Partial Public Class Form1

@@ -1,5 +1,5 @@
 Imports System.Data
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports office = Microsoft.Office.Core
 Imports Microsoft.Win32
 Imports System.Drawing.Printing

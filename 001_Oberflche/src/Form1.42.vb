@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On 
 
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports System.Resources
 
 

@@ -1,5 +1,5 @@
-Imports System.Data.Odbc
-Imports System.Data.Odbc.OdbcException
+Imports System.Data.OleDb
+Imports System.Data.OleDb.OleDbException
 Imports System
 Imports Microsoft.VisualBasic
 Imports System.Text.RegularExpressions ' zur Stringumwandlung in Excel

@@ -2,7 +2,7 @@ Imports DataSetSherlock
 Imports ChartDirector
 Imports System.IO.Ports
 Imports Microsoft.Office.Interop
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports office = Microsoft.Office.Core
 Imports excel = Microsoft.Office.Interop.Excel
 Imports System.Math
