@@ -27,7 +27,7 @@ sleep 1
 export DUREP_DB_DIR=$(mktemp -d)
 bash 001_Oberflche/db/start-db.sh "$DUREP_DB_DIR" >/dev/null
 trap 'kill $xvfb; kill $(cat $DUREP_DB_DIR/mysqld.pid)' EXIT
-bash stubs/printer/start-cups.sh >/dev/null 2>&1
+bash stubs/printer/start-cups.sh >/dev/null
 
 result=$(mktemp --suffix=.xml)
 status=0
