@@ -25,5 +25,5 @@ if [ -z "$DISPLAY" ]; then
     sleep 1
 fi
 bash "$top/001_Oberflche/db/start-db.sh" "$DUREP_DB_DIR" >/dev/null
-bash "$top/stubs/printer/start-cups.sh" >/dev/null 2>&1
+bash "$top/stubs/printer/start-cups.sh" >/dev/null
 MONO_IOMAP=all mono "$top/001_Oberflche/src/bin/Debug/net48/Oberflche.exe" "$@"
