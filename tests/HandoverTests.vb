@@ -51,7 +51,8 @@ Public Class HandoverTests
         Assert.Equal("zweite", zeile("Bemerkung"))
         Assert.Equal(SheetTests.E.Modell_code, zeile("MSCODE1") & zeile("MSCODE2"))
 
-        ' Open orders, one picked and released with its commission number
+        ' On the server: open orders, one picked and released with its commission number
+        If Not server Then Return
         Fire(f.PictureBox3, "Click")
         Assert.True(f.Bestell_Verwaltung.Visible)
         f.CB_KundenNr.SelectedIndex = 0
@@ -61,9 +62,7 @@ Public Class HandoverTests
         Oberfläche.Datenbanken.Anbinden_Uebergabe_von_V("K4711/10/", server)
         zeile = Oberfläche.Variablen.Dataset_DRP.Tables(tabelle).Rows(0)
         Assert.Equal("KOM-1", zeile("Komnummer"))
-        If server Then
-            Assert.Equal(1, CInt(zeile("Freigabe")))
-            Assert.Equal(Environment.UserName, zeile("Bearbeiter"))
-        End If
+        Assert.Equal(1, CInt(zeile("Freigabe")))
+        Assert.Equal(Environment.UserName, zeile("Bearbeiter"))
     End Sub
 End Class

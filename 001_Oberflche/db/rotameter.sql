@@ -381,6 +381,6 @@ CREATE TABLE uebergabe_von_V (ID INT AUTO_INCREMENT PRIMARY KEY, suchfeld VARCHA
  Medium0 VARCHAR(50), Temperatur_Einh VARCHAR(20), Dichte_einh VARCHAR(20), Viskos_einh VARCHAR(20), Druck_einh VARCHAR(20), Druck_typ_txt VARCHAR(20), Einheit VARCHAR(20),
  SWK_index VARCHAR(50), Kennfeld VARCHAR(20), Datum VARCHAR(30), Zeit VARCHAR(30), Temperatur DOUBLE, Dichte DOUBLE, Dichte_IN DOUBLE, Viskos DOUBLE, Druck DOUBLE,
  Bezugs_druck DOUBLE, Bezugs_temp DOUBLE, MB_von DOUBLE, MB_bis DOUBLE, MB_teilung DOUBLE, MB_MAX DOUBLE, Abgleich VARCHAR(50), Druck_typ INT,
- IB BIT(1), USA BIT(1), Gas BIT(1), mA BIT(1), Pneumatik BIT(1), Freigabe INT DEFAULT 0);
--- the program writes no Freigabe here (NULL) but reads it as a number: a new row is not released
-CREATE TRIGGER uebergabe_von_V_neu BEFORE INSERT ON uebergabe_von_V FOR EACH ROW SET NEW.Freigabe = COALESCE(NEW.Freigabe, 0);
+ IB BIT(1), USA BIT(1), Gas BIT(1), mA BIT(1), Pneumatik BIT(1),
+ -- the program releases only the server's rows (uebergabe_V): a local row is never released, and Button10 reads that before it overwrites one
+ Freigabe INT AS (0) VIRTUAL);

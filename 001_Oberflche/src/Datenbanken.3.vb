@@ -367,18 +367,16 @@ Fehlermeldung:
     ''' </summary>
     Public Function Anbinden_Uebergabe_von_V_offen() As Integer
         On Error GoTo Fehler
-        ' Without a server the open orders are those of the local table (as in Anbinden_Uebergabe_von_V).
-        Dim Tabelle As String = If(Kalibrierhaus_SQL_Aktiv, "uebergabe_V", "uebergabe_von_V")
-        DataAdapter_drp = New OdbcDataAdapter("SELECT * FROM " & Tabelle & " where Freigabe=0 ORDER By Kundennr", If(Kalibrierhaus_SQL_Aktiv, Dataconnector_drp8, Dataconnector_drp3))
+        DataAdapter_drp = New OdbcDataAdapter("SELECT * FROM uebergabe_V where Freigabe=0 ORDER By Kundennr", Dataconnector_drp8)
         CB_DRP2 = New System.Data.Odbc.OdbcCommandBuilder(DataAdapter_drp)
         ' FillSchema first gives the table its key and column types, which the command builder
         ' needs to generate update commands.
-        DataAdapter_drp.FillSchema(Dataset_DRP, SchemaType.Source, Tabelle)
+        DataAdapter_drp.FillSchema(Dataset_DRP, SchemaType.Source, "uebergabe_V")
         ' Clearing before Fill makes a reload replace the rows. Records no longer open would
         ' otherwise stay in the table.
-        Dataset_DRP.Tables(Tabelle).Clear()
-        DataAdapter_drp.Fill(Dataset_DRP, Tabelle)
-        Dataview_Uebergabe_von_V = New System.Data.DataView(Dataset_DRP.Tables(Tabelle), "", "", System.Data.DataViewRowState.CurrentRows)
+        Dataset_DRP.Tables("uebergabe_V").Clear()
+        DataAdapter_drp.Fill(Dataset_DRP, "uebergabe_V")
+        Dataview_Uebergabe_von_V = New System.Data.DataView(Dataset_DRP.Tables("uebergabe_V"), "", "", System.Data.DataViewRowState.CurrentRows)
         ' The Return must come before the label so that a successful load does not fall into the
         ' error message.
         Return Dataview_Uebergabe_von_V.Count

@@ -2,7 +2,7 @@
 
 Imports Microsoft.Win32
 Imports System.Math
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports Tabelle_Name1_Sample.DataSet_DRP
 Imports Oberfläche.standard
 Imports Oberfläche.modul1

@@ -180,7 +180,7 @@ L0:
         MsgBox("Fehler Freigabe abspeichern")
         Exit Sub
 L1:
-        DataAdapter_drp.Update(Übergabe_tabelle)
+        DataAdapter_drp.Update(Dataset_DRP, "uebergabe_V")
     End Sub
 #End Region
 #Region "Zeile übergabetabelle ändern"

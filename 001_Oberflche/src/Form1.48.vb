@@ -1,6 +1,6 @@
 Imports System.Math
 Imports System.Drawing.Color
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports Oberfläche.standard
 Imports raltelor.standard
 

@@ -1,4 +1,4 @@
-Imports System.Data.Odbc
+Imports System.Data.OleDb
 Imports System.Math
 Imports Microsoft.Office.Interop
 Partial Public Class Form1
