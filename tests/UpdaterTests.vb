@@ -92,11 +92,12 @@ Public Class UpdaterTests
     Public Sub FtpUpdateInstallsNewerPackages()
         Serve(Path.GetDirectoryName(Packages(Path.Combine(dir, "srv", "UPDATE"))))
         File.WriteAllText(Path.Combine(dir, "db", "rotameter.mdb"), "rotameter 0004")
+        File.WriteAllText(Path.Combine(dir, "db", "fenberix.mdb"), "fenberix 0002")
         Dim seen As String = Start(Installed(), Versions()(0), Versions()(1), "do:click", "do:yes", "do:exit")
         Assert.Contains("update successful", seen)
         Assert.Equal("new program", File.ReadAllText(Path.Combine(dir, "prog.exe")))
         Assert.Equal("rotameter 0005", File.ReadAllText(Path.Combine(dir, "db", "rotameter.mdb")))
-        Assert.False(File.Exists(Path.Combine(dir, "db", "fenberix.mdb")))
+        Assert.Equal("fenberix 0002", File.ReadAllText(Path.Combine(dir, "db", "fenberix.mdb")))
         Assert.Contains("PASS *** | 230", seen)
         Assert.DoesNotContain("<FTP_PASSWORD_2>", seen)
     End Sub
@@ -104,10 +105,12 @@ Public Class UpdaterTests
     <Fact>
     Public Sub FileUpdateInstallsEachPackageOnce()
         Dim folder As String = Packages(Path.Combine(dir, "cd"))
+        File.WriteAllText(Path.Combine(dir, "db", "fenberix.mdb"), "fenberix 0002")
         Dim seen As String = Start(Installed(), Versions()(0), Versions()(1), "set:UPDATE:FILE=1", "do:click", "do:file:" & Path.Combine(folder, "impressum.zip"), "do:yes", "do:exit")
         Assert.Contains("update successful", seen)
         Assert.Equal("new program", File.ReadAllText(Path.Combine(dir, "prog.exe")))
         Assert.Equal("rotameter 0005", File.ReadAllText(Path.Combine(dir, "db", "rotameter.mdb")))
+        Assert.Equal("fenberix 0002", File.ReadAllText(Path.Combine(dir, "db", "fenberix.mdb")))
         Assert.Single(seen.Split(New String() {"install prog.zip"}, StringSplitOptions.None).Skip(1))
     End Sub
 

@@ -547,18 +547,6 @@ weiter:
             If hostname = "" Then GoTo weiter
 
 
-            '  delete old versions
-            If clientname <> "" Then
-                Try
-                    If Verzeichnis = "" Then
-                        Kill(Client_Inst_path & "\" & clientname.Trim)
-                    Else
-                        Kill(Client_Inst_path & "\" & Verzeichnis & "\" & clientname.Trim)
-                    End If
-                Catch e As Exception
-                End Try
-            End If
-
             parms = Dataview_IO(i - 1).Row("aktiv")
             If Len(activ_db_number) > 0 Then parms = Mid(parms, 2, 2)
             activ_db_number = Int(Val(parms))
@@ -575,6 +563,17 @@ weiter:
                 Else
                     GoTo weiter
                 End If
+            End If
+            '  delete old versions
+            If clientname <> "" Then
+                Try
+                    If Verzeichnis = "" Then
+                        Kill(Client_Inst_path & "\" & clientname.Trim)
+                    Else
+                        Kill(Client_Inst_path & "\" & Verzeichnis & "\" & clientname.Trim)
+                    End If
+                Catch e As Exception
+                End Try
             End If
             If Verzeichnis = "" Then
                 nresult = sevZIP_UnzipEx(Client_Path & "\" & Client_Temp_path & "\" & hostname, Client_Inst_path, "*.*", 0, "", 2, 0)
@@ -609,18 +608,6 @@ weiter:
             If hostname = "" Then GoTo weiter
 
 
-            '  delete old versions
-            If clientname <> "" Then
-                Try
-                    If Verzeichnis = "" Then
-                        Kill(Client_Inst_path & "\" & clientname.Trim)
-                    Else
-                        Kill(Client_Inst_path & "\" & Verzeichnis & "\" & clientname.Trim)
-                    End If
-                Catch e As Exception
-                End Try
-            End If
-
             parms = Dataview_IO(i - 1).Row("aktiv")
             If Len(activ_db_number) > 0 Then parms = Mid(parms, 2, 2)
             activ_db_number = Int(Val(parms))
@@ -637,6 +624,17 @@ weiter:
                 Else
                     GoTo weiter
                 End If
+            End If
+            '  delete old versions
+            If clientname <> "" Then
+                Try
+                    If Verzeichnis = "" Then
+                        Kill(Client_Inst_path & "\" & clientname.Trim)
+                    Else
+                        Kill(Client_Inst_path & "\" & Verzeichnis & "\" & clientname.Trim)
+                    End If
+                Catch e As Exception
+                End Try
             End If
             If Verzeichnis = "" Then
                 nresult = sevZIP_UnzipEx(File_Import_path & hostname, Client_Inst_path, "*.*", 0, "", 2, 0)
