@@ -1,7 +1,8 @@
 #!/bin/sh
 # Starts a private MariaDB server on 127.0.0.1 that stands in for the Access files
 # (Einheiten, Messstoffe, rotameter, Fenberix, User) and the two SQL servers (Canias, Kalibrier_db),
-# creates the logins of the connection strings and loads the *.sql scripts of this folder.
+# and, when DATADIR is new, creates the logins of the connection strings and loads the *.sql scripts
+# of this folder (a DATADIR in use keeps its rows, as the Access files do).
 # Usage: start-db.sh [DATADIR]   (default /tmp/durep-db; env DUREP_DB_PORT, default 3306 = the port in the
 # program's connection strings, so only tools that take their own port can use another)
 # Needs: mariadb-server, odbc-mariadb, unixodbc (Debian 12).
@@ -20,8 +21,10 @@ if ! odbcinst -q -d -n "MariaDB Unicode" >/dev/null 2>&1; then
   odbcinst -i -d -f "$DATA/odbcinst.ini"
 fi
 
+new=0
 if ! $CLIENT -e "select 1" >/dev/null 2>&1; then
   if [ ! -d "$DATA/mysql" ]; then
+    new=1
     mariadb-install-db --no-defaults --datadir="$DATA" --user="$(id -un)" \
       --auth-root-authentication-method=socket --skip-test-db \
       --lower-case-table-names=1 >"$DATA/install.log" 2>&1
@@ -36,6 +39,7 @@ if ! $CLIENT -e "select 1" >/dev/null 2>&1; then
   done
 fi
 
+[ $new = 1 ] || { echo "MariaDB on 127.0.0.1:$PORT, data $DATA kept"; exit 0; }
 # Logins: durep (the former Access files), canias (registry SQL_Username/SQL_UserPW),
 # kalibrier (SETUP.UserName, empty password as the code sends it)
 $CLIENT <<SQL

@@ -233,6 +233,8 @@ Partial Public Class Form1
         End If
 
         XML_Path = GetSetting("welbetor", "Durep_V", "XMLPath", "")
+        ' The language chosen last (Sprache_wechseln stores it) is taken before the texts are bound.
+        Sprache = Val(GetSetting("welbetor", "Durep_V", "Sprache", "0"))
 
         Datenbanken_Anbinden()
 

@@ -257,7 +257,7 @@ Partial Public Class Form1
         ' M1, M2 and M3 take menu items 0, 1 and 2 and show images Button_nr(11), (12) and (13)
         ' respectively.
         DRP_Eingabe.Modell = Model_Menu.MenuItems.Item(0).Text
-        Form.ActiveForm.Refresh()
+        Me.Refresh()
         PictureBox1.Visible = False
         Bild_fl.Image = ImageList1.Images(Button_nr(11))
         Bild_gas.Image = ImageList1.Images(Button_nr(11))
@@ -283,7 +283,7 @@ Partial Public Class Form1
         DRP_Eingabe.Modell = Model_Menu.MenuItems.Item(2).Text
         Bild_fl.Image = ImageList1.Images(Button_nr(13))
         Bild_gas.Image = ImageList1.Images(Button_nr(13))
-        Form.ActiveForm.Refresh()
+        Me.Refresh()
         PictureBox1.Image = Image_Anzeigebild.Images(Button_nr(13))
         PictureBox1.Visible = True
         If Not Lader_ok Then TabAusgabe.Visible = False

@@ -467,7 +467,6 @@ Partial Public Class Form1
         MyGraphics.FillRectangle(Brushes.White, 100, 985, 630, 15) ' rahmen
         MyGraphics.FillRectangle(Brushes.Silver, 100, 985, 630, 2) ' rahmen
 
-        MyGraphics.Dispose()
         pageNr = pageNr + 1
         With myPageSetting.PrinterSettings
             Dim leavesheet As Integer = 1

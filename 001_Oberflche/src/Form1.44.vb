@@ -207,9 +207,9 @@ Partial Public Class Form1
 
     Private Sub TB_DBL_Optionen_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_DBL_Optionen.TextChanged
         ' The /BG and /B0 /B1 boxes are shown while the options name them.
-        TB_DBL_OPT_BG.Visible = InStr(TB_DBL_Optionen.Text, "/BG") > 0
+        TB_DBL_OPT_BG.Visible = InStr(TB_DBL_Optionen.Text.ToUpper, "/BG") > 0
         L_DBL_OPT_BG.Visible = TB_DBL_OPT_BG.Visible
-        TB_DBL_opt_B0B1.Visible = InStr(TB_DBL_Optionen.Text, "/B0") > 0 Or InStr(TB_DBL_Optionen.Text, "/B1") > 0
+        TB_DBL_opt_B0B1.Visible = InStr(TB_DBL_Optionen.Text.ToUpper, "/B0") > 0 Or InStr(TB_DBL_Optionen.Text.ToUpper, "/B1") > 0
         L_DBL_opt_B0B1.Visible = TB_DBL_opt_B0B1.Visible
     End Sub
 

@@ -49,7 +49,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Offers the models that fit the current phase (Messstoff_Gas), fills Button_nr with the
     ''' picture of each start button and menu model, and clears a chosen model that does not fit
-    ''' the phase. The buttons "?", 10 and Fenberix (15) always stay.
+    ''' the phase. The buttons "?" and 10 always stay; Fenberix (15) only when its tables are loaded.
     ''' </summary>
     Private Sub Modelle_Auswählen()
         Dim i As Integer
@@ -61,6 +61,7 @@ Partial Public Class Form1
             If Knopf.ToolTipText <> "" And Knopf.ToolTipText <> "?" And Knopf.ImageIndex <> 10 And Knopf.ImageIndex <> 15 Then
                 Knopf.Enabled = Modell_für_Phase(Knopf.ToolTipText, DRP_Eingabe.Messstoff_Gas)
             End If
+            If Knopf.ImageIndex = 15 Then Knopf.Enabled = Fenberix_incl
         Next
         For i = 0 To Model_Menu.MenuItems.Count - 1
             ' A menu model without its own start button keeps the picture of its slot.
