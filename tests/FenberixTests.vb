@@ -1,4 +1,4 @@
-' Fenberix sizing (J14): the mode switch (argument 2, toolbar button 15), candidates with the
+' Fenberix sizing: the mode switch (argument 2, toolbar button 15), candidates with the
 ' ten-step table, refused density/viscosity, the chart and the data sheet page.
 Imports Oberfläche.Variablen
 
@@ -29,16 +29,15 @@ Public Class FenberixTests
         c = chart.GetPixel(60 + CInt(51), 36)
         Assert.True(c.R > 150 And c.B < 100, "red at the start: " & c.ToString)
 
-        ' The data sheet page, through the program's own print handlers, into a preview image.
+        ' The data sheet page printed twice by DR2_Print: the second PDF holds the chart too.
         f.Button4.PerformClick()
         f.DR2_Kunde.Text = "Kunde 1"
-        f.PrintDocument2.PrintController = New Drawing.Printing.PreviewPrintController()
-        f.PrintDocument2.Print()
-        Dim page As Drawing.Image = CType(f.PrintDocument2.PrintController, Drawing.Printing.PreviewPrintController).GetPreviewPageInfo()(0).Image
-        Dim bmp As New Drawing.Bitmap(page, 850, 1100)
+        SheetTests.Gedruckt(f.DR2_Print)
+        SheetTests.Ausgabe("pdftoppm", "-png -r 50 -singlefile """ & SheetTests.Gedruckt(f.DR2_Print) & """ seite")
+        Dim bmp As New Drawing.Bitmap("seite.png")
         Dim farbig As Integer = 0
-        For x As Integer = 100 To 729 Step 3
-            For y As Integer = 700 To 980 Step 3
+        For x As Integer = 0 To bmp.Width - 1 Step 2
+            For y As Integer = 0 To bmp.Height - 1 Step 2
                 Dim p As Drawing.Color = bmp.GetPixel(x, y)
                 If p.B > 150 And p.R < 100 Then farbig += 1
             Next
@@ -61,9 +60,7 @@ Public Class FenberixTests
     End Sub
 
     Public Shared Sub Air(ByVal f As Oberfläche.Form1)
-        For Each b As ToolBarButton In f.ToolBar2.Buttons
-            If b.ImageIndex = 15 Then GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar2, New Object() {New ToolBarButtonClickEventArgs(b)})
-        Next
+        InputTests.Choose(f, "FENBERIX")
         Assert.True(Fenberix_Auswahl)
         f.TXT_Medium_GAS.Text = "Luft"
         Fire(f.TXT_Medium_GAS, "LostFocus")

@@ -1,4 +1,4 @@
-' Hand-over to the calibration house (J15): with a server (Kalibrier_db.uebergabe_V) and without
+' Hand-over to the calibration house: with a server (Kalibrier_db.uebergabe_V) and without
 ' (the rotameter table uebergabe_von_V).
 Public Class HandoverTests
     ' Switches SETUP to the calibration house (server name or none) for one run.
@@ -56,8 +56,8 @@ Public Class HandoverTests
         Fire(f.PictureBox3, "Click")
         Assert.True(f.Bestell_Verwaltung.Visible)
         f.CB_KundenNr.SelectedIndex = 0
+        Assert.True(f.Button15.Enabled)
         f.TextBox1.Text = "KOM-1"
-        f.Button15.Enabled = True
         f.Button15.PerformClick()
         Oberfläche.Datenbanken.Anbinden_Uebergabe_von_V("K4711/10/", server)
         zeile = Oberfläche.Variablen.Dataset_DRP.Tables(tabelle).Rows(0)

@@ -2,7 +2,8 @@
 ' as a child (End stops the process, and the modules keep their state). Arguments: main, the
 ' scenario as Class.Method, then set:SECTION:KEY=VALUE settings and the program's own arguments.
 ' The scenario runs on the UI thread once Form1 has loaded and is shown, with the form as argument;
-' message boxes are printed as BOX lines and answered with the next of Answers, else OK/Yes.
+' message boxes are printed as BOX lines and answered with the next of Answers, else OK/Yes; other
+' dialogs as FORM lines: an InputBox gets the next of Answers, the print dialog OK, others are closed.
 ' The child prints PASS, or FAIL and the exception, and exits.
 Module MainRobot
     Public Answers As New Queue(Of String)
@@ -38,6 +39,13 @@ Module MainRobot
                 For Each c As Control In f.Controls
                     If TypeOf c Is Button AndAlso (c.Text = answer Or c.Text = "OK") Then CType(c, Button).PerformClick() : Exit For
                 Next
+                Return
+            ElseIf f.Visible AndAlso f.Modal Then
+                Console.WriteLine("FORM " & f.Text)
+                For Each c As Control In f.Controls
+                    If TypeOf c Is TextBox AndAlso f.GetType().Name <> "DialogForm" Then c.Text = Answers.Dequeue()
+                Next
+                If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
                 Return
             End If
         Next

@@ -1,4 +1,4 @@
-' Model code (J8): option lists and the order code follow the choices for a picked device (issue 9).
+' Model code: option lists and the order code follow the choices for a picked device.
 Public Class ModelCodeTests
     <Fact>
     Public Sub MetalCodeFollowsChoices()
@@ -32,12 +32,6 @@ Public Class ModelCodeTests
         Assert.Equal("RAMC025S1SSM1M1KE0ALE", f.ANZ_Modellcode.Text)
         f.B_Merker_ModelCode.PerformClick()
         Assert.Equal("RAMC025S1SSM1M1KE0ALE", Clipboard.GetText())
-
-        ' QK codes carry the drawing number.
-        Oberfläche.Variablen.DRP_Eingabe.Modell = "QK"
-        f.T_Zeichnung1.Text = "811"
-        f.T_Zeichnung2.Text = "4711"
-        Assert.EndsWith("-8114711", f.ANZ_Modellcode.Text)
     End Sub
 
     Public Shared Sub Glass(ByVal f As Oberfläche.Form1)

@@ -1,4 +1,4 @@
-' Saved calculations in the User database (J13) and the XML export/import (J12).
+' Saved calculations in the User database and the XML export/import.
 Public Class SaveTests
     <Fact>
     Public Sub CalculationSavedLoadedDeleted()
@@ -51,7 +51,7 @@ Public Class SaveTests
     Public Shared Sub XmlExport(ByVal f As Oberfläche.Form1)
         SheetTests.Gerät_berechnen(f)
         f.TB_DBL_Bearbeiter.Text = "Meier" : Fire(f.TB_DBL_Bearbeiter, "LostFocus")
-        SheetTests.Eingabe("export1")
+        MainRobot.Answers.Enqueue("export1")
         f.BT_SAP.PerformClick()
         Dim datei As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "SAP", "export1.xml")
         Dim doc As New Xml.XmlDocument

@@ -1,4 +1,4 @@
-' Sizing (J7): check values, calculate, rank and pick a rotameter (issue 8).
+' Sizing: check values, calculate, rank and pick a rotameter.
 Public Class SizingTests
     <Fact>
     Public Sub AirRanksDevicesAndLargerFlowPicksLargerDevice()
@@ -19,9 +19,7 @@ Public Class SizingTests
     ' user does.
     Friend Shared Sub Rechnen(ByVal f As Oberfläche.Form1, ByVal modell As String, ByVal gas As Boolean, ByVal einheit As String, ByVal qmax As String)
         If Not gas Then f.TabControl1.SelectedIndex = 1
-        For Each b As ToolBarButton In f.ToolBar2.Buttons
-            If b.ToolTipText = modell Then GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar2, New Object() {New ToolBarButtonClickEventArgs(b)})
-        Next
+        InputTests.Choose(f, modell)
         Dim q As TextBox = If(gas, f.IB_Qmax_gas, f.IB_Qmax_fl)
         Dim einh As ComboBox = If(gas, f.CB_DF_Einheit_gas, f.CB_DF_Einheit_fl)
         einh.Text = einheit

@@ -1,8 +1,8 @@
-' Start-up (J1) and the data load of the main program against the seeded MariaDB server.
+' Start-up and the data load of the main program against the seeded MariaDB server.
 Public Class StartupTests
     <Fact>
-    Public Sub StartShowsGasTabWithDefaultMedium()
-        Pass("StartupTests.GasTabWithDefaultMedium")
+    Public Sub RotameterOnlyStartShowsGasTabWithoutFenberix()
+        Pass("StartupTests.GasTabWithDefaultMedium", "1")
     End Sub
 
     Public Shared Sub GasTabWithDefaultMedium(ByVal f As Oberfläche.Form1)
@@ -10,6 +10,7 @@ Public Class StartupTests
         Assert.Equal("Luft", f.CB_Medium_gas.Text)
         Assert.NotEqual("", f.IB_Temp_gas.Text)
         Assert.NotEqual("", f.IB_Druck_gas.Text)
+        Assert.False(f.ToolBar2.Buttons.Cast(Of ToolBarButton).First(Function(b) b.ImageIndex = 15).Enabled)
     End Sub
 
     <Fact>
