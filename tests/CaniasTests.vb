@@ -22,12 +22,13 @@ Public Class CaniasTests
              "set:DUREP_V:SQL_Table=Auftraege", "set:DUREP_V:SQL_Username=canias", "set:DUREP_V:SQL_UserPW=canias")
         Dim t As DataTable = Abfrage("SELECT iD, state, ERRNUM, InfoToSAP FROM Auftraege WHERE iD IS NOT NULL ORDER BY iD")
         ' Fenberix gas and liquid, a density no Fenberix meter takes (message 14), a rotameter flow
-        ' above every device (98), RAMC air and water sized to the ordered tube and float.
-        Dim state() As Integer = {1, 1, 2, 2, 1, 1}
-        Dim errnum() As Integer = {0, 0, 14, 98, 0, 0}
+        ' above every device (98), RAMC air and water, RAGG water, RAKD air and RAGR water sized to the
+        ' ordered tube and float.
+        Dim state() As Integer = {1, 1, 2, 2, 1, 1, 1, 1, 1}
+        Dim errnum() As Integer = {0, 0, 14, 98, 0, 0, 0, 0, 0}
         Dim ok As String = " mscode ok  (no Messages)"
-        Dim info() As String = {ok, ok, " mscode not match  (incl.Messages) ( 14)", " mscode not match  (incl.Messages) DF too high", ok, ok}
-        For i As Integer = 0 To 5
+        Dim info() As String = {ok, ok, " mscode not match  (incl.Messages) ( 14)", " mscode not match  (incl.Messages) DF too high", ok, ok, ok, ok, ok}
+        For i As Integer = 0 To 8
             Assert.Equal(state(i), CInt(t.Rows(i)("state")))
             Assert.Equal(errnum(i), CInt(t.Rows(i)("ERRNUM")))
             Assert.StartsWith(info(i), CStr(t.Rows(i)("InfoToSAP")))

@@ -45,11 +45,11 @@ Public Class ModelCodeTests
         SizingTests.Wählen(f)
         f.BT_Modell_Code.PerformClick()
         ' model, size, connection, connection-fitting material, version, tube, scale, float
-        Assert.Equal("RAGG015S1SS-SSNG2DG2F", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAGG015S1SS-SSNNNBG002DSTI02F", f.ANZ_Modellcode.Text)
         f.AW_Nennweite.Text = "DN25"
         Assert.Equal("Innengewinde PN16", Liste(f.AW_Prozessanschluss))
-        Assert.Equal("RAGG025G6PV-PVNG2DG2F", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAGG025G6PV-PVNNNBG002DSTI02F", f.ANZ_Modellcode.Text)
         f.AW_Skalenausf.Text = "Prozentskala"
-        Assert.Equal("RAGG025G6PV-PVNG2PG2F", f.ANZ_Modellcode.Text)
+        Assert.Equal("RAGG025G6PV-PVNNNBG002PSTI02F", f.ANZ_Modellcode.Text)
     End Sub
 End Class

@@ -82,17 +82,23 @@ CREATE TABLE Werkstoff_A (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung VARC
 INSERT INTO Werkstoff_A VALUES (1,'SS','1.4404','Edelstahl 1.4404','stainless steel 316L','acier inox 316L',-80,400,16.5,1),
 (2,'TI','1.4571','Edelstahl 1.4571','stainless steel 316Ti','acier inox 316Ti',-80,400,16.5,2),(3,'GL','Borosilikatglas','Borosilikatglas','borosilicate glass','verre borosilicaté',-20,200,3.3,3),
 (4,'PV','PVDF','PVDF','PVDF','PVDF',-20,120,120,4),(5,'AL','Aluminium','Aluminium','aluminium','aluminium',-50,200,23,5);
--- MB_Anfang/MB_Ende: scale start/end height (mm); Maximaldruck bar; metal tube codes begin with the material code, as the
--- RAMC MS code holds it at 10-11 inside tube+float code at 10-16 (after model, 3-digit size code and connection)
+-- MB_Anfang/MB_Ende: scale start/end height (mm); Maximaldruck bar; RAMC tube codes begin with the material code, as the
+-- RAMC MS code holds it at 10-11 inside tube+float code at 10-16 (after model, 3-digit size code and connection).
+-- Glass (4-6) and RAKD (7-9) tube codes have 5 characters with the tube type (Messr_Typ_A) second: the glass MS code holds
+-- the tube at 18-22 (type at 19), RAGR at 7-11 (type at 8), RAKD at 10-14.
 CREATE TABLE Messrohre_A (ID INT PRIMARY KEY, Nr_Messr_Typ INT, Nr_R_Werkstoff INT, MB_Anfang DOUBLE, MB_Ende DOUBLE, Maximaldruck DOUBLE, MR_Code VARCHAR(10));
 INSERT INTO Messrohre_A VALUES
 (1,2,1,10.0,100.0,40.0,'SSM1'),
 (2,2,1,10.0,100.0,40.0,'SSM2'),
 (3,2,1,10.0,100.0,40.0,'SSM3'),
-(4,1,3,10.0,100.0,10.0,'G1'),
-(5,1,3,10.0,100.0,10.0,'G2'),
-(6,1,3,10.0,100.0,10.0,'G3');
--- floats: Durchmesser mm, Masse g, Dichte g/cm³
+(4,1,3,10.0,100.0,10.0,'BG001'),
+(5,1,3,10.0,100.0,10.0,'BG002'),
+(6,1,3,10.0,100.0,10.0,'BG003'),
+(7,2,1,10.0,100.0,40.0,'SM001'),
+(8,2,1,10.0,100.0,40.0,'SM002'),
+(9,2,1,10.0,100.0,40.0,'SM003');
+-- floats: Durchmesser mm, Masse g, Dichte g/cm³; the material-2 floats (glass models and RAKD) have 6-character codes with
+-- the material code at 2-3, as the glass MS code holds the float at 24-29 (material at 25-26), RAGR at 13-18 (at 14-15)
 CREATE TABLE SWK_A (ID INT PRIMARY KEY, Code VARCHAR(10), Nr_SWK_Werkst INT, Durchmesser DOUBLE, Masse DOUBLE, Dichte DOUBLE, Kennlinienfeld_bez VARCHAR(10), Grenzwertschalter BIT(1), `Index` VARCHAR(10));
 INSERT INTO SWK_A VALUES
 (1,'M1G',1,12.0,5.6,7.98,'KL01',1,'A'),
@@ -101,25 +107,26 @@ INSERT INTO SWK_A VALUES
 (4,'M1F',1,12.0,2.6,7.98,'KL01',1,'A'),
 (5,'M2F',1,20.0,5.8,7.98,'KL01',1,'B'),
 (6,'M3F',1,32.0,14.1,7.98,'KL01',1,'C'),
-(7,'G1G',2,10.0,8.8,7.98,'KN03',0,'A'),
-(8,'G2G',2,15.0,24.2,7.98,'KN03',0,'B'),
-(9,'G3G',2,25.0,53.4,7.98,'KN03',0,'C'),
-(10,'G1F',2,10.0,4.1,7.98,'KN03',0,'A'),
-(11,'G2F',2,15.0,11.1,7.98,'KN03',0,'B'),
-(12,'G3F',2,25.0,25.2,7.98,'KN03',0,'C'),
+(7,'STI01G',2,10.0,8.8,7.98,'KN03',0,'A'),
+(8,'STI02G',2,15.0,24.2,7.98,'KN03',0,'B'),
+(9,'STI03G',2,25.0,53.4,7.98,'KN03',0,'C'),
+(10,'STI01F',2,10.0,4.1,7.98,'KN03',0,'A'),
+(11,'STI02F',2,15.0,11.1,7.98,'KN03',0,'B'),
+(12,'STI03F',2,25.0,25.2,7.98,'KN03',0,'C'),
 (13,'M1K',1,12.0,8.1,7.98,'KL01',1,'D'),
 (14,'M2K',1,20.0,17.9,7.98,'KL01',1,'E'),
 (15,'M3K',1,32.0,42.5,7.98,'KL01',1,'F'),
 (16,'M1L',1,12.0,3.7,7.98,'KL01',1,'D'),
 (17,'M2L',1,20.0,8.4,7.98,'KL01',1,'E'),
 (18,'M3L',1,32.0,20.3,7.98,'KL01',1,'F'),
-(19,'G1K',2,10.0,12.7,7.98,'KN03',0,'D'),
-(20,'G2K',2,15.0,34.8,7.98,'KN03',0,'E'),
-(21,'G3K',2,25.0,76.9,7.98,'KN03',0,'F'),
-(22,'G1L',2,10.0,5.9,7.98,'KN03',0,'D'),
-(23,'G2L',2,15.0,16.0,7.98,'KN03',0,'E'),
-(24,'G3L',2,25.0,36.3,7.98,'KN03',0,'F');
--- tube/float combinations (13-24: the same tubes with the heavier float K/L, range x1.2); Nr_MB_Messstoff 1 gas (air), 2 liquid (water): QV_min/QV_max l/h of that medium at MB_Anfang/MB_Ende;
+(19,'STI01K',2,10.0,12.7,7.98,'KN03',0,'D'),
+(20,'STI02K',2,15.0,34.8,7.98,'KN03',0,'E'),
+(21,'STI03K',2,25.0,76.9,7.98,'KN03',0,'F'),
+(22,'STI01L',2,10.0,5.9,7.98,'KN03',0,'D'),
+(23,'STI02L',2,15.0,16.0,7.98,'KN03',0,'E'),
+(24,'STI03L',2,25.0,36.3,7.98,'KN03',0,'F');
+-- tube/float combinations (13-24: the same tubes with the heavier float K/L, range x1.2; 25-36: the RAKD tubes with the
+-- material-2 floats, as 7-12 and 19-24); Nr_MB_Messstoff 1 gas (air), 2 liquid (water): QV_min/QV_max l/h of that medium at MB_Anfang/MB_Ende;
 -- Visko_Grenz -99 = no limit; Druckverlust mbar
 CREATE TABLE MR_SWK_Komb_A (ID INT PRIMARY KEY, Nr_SWK INT, Nr_MR INT, Nr_Messr_Typ INT, Nr_MB_Messstoff INT, Visko_Grenz DOUBLE, Standard_FL BIT(1), Standard_G BIT(1),
  QV_min DOUBLE, QV_max DOUBLE, Druckverlust DOUBLE);
@@ -147,7 +154,19 @@ INSERT INTO MR_SWK_Komb_A VALUES
 (21,21,6,1,1,-99.0,0,1,9405.453,52401.812,36.0),
 (22,22,4,1,2,-99.0,1,0,32.561,181.414,14.0),
 (23,23,5,1,2,-99.0,1,0,81.817,455.835,22.0),
-(24,24,6,1,2,-99.0,1,0,207.363,1155.305,36.0);
+(24,24,6,1,2,-99.0,1,0,207.363,1155.305,36.0),
+(25,7,7,2,1,-99.0,0,1,1257.202,7004.411,10.0),
+(26,8,8,2,1,-99.0,0,1,3150.092,17550.513,15.0),
+(27,9,9,2,1,-99.0,0,1,7828.024,43613.278,25.0),
+(28,10,7,2,2,-99.0,1,0,26.893,149.835,10.0),
+(29,11,8,2,2,-99.0,1,0,67.805,377.768,15.0),
+(30,12,9,2,2,-99.0,1,0,172.163,959.191,25.0),
+(31,19,7,2,1,-99.0,0,1,1513.278,8431.118,14.0),
+(32,20,8,2,1,-99.0,0,1,3787.157,21099.876,22.0),
+(33,21,9,2,1,-99.0,0,1,9405.453,52401.812,36.0),
+(34,22,7,2,2,-99.0,1,0,32.561,181.414,14.0),
+(35,23,8,2,2,-99.0,1,0,81.817,455.835,22.0),
+(36,24,9,2,2,-99.0,1,0,207.363,1155.305,36.0);
 CREATE TABLE MB_Messstoff (ID INT PRIMARY KEY, Bezeichnung VARCHAR(30), Temperatur DOUBLE, Druck DOUBLE, Dichte DOUBLE, Viskosität DOUBLE);
 INSERT INTO MB_Messstoff VALUES (1,'Luft',20,1.013,0.001205,0.01813),(2,'Wasser',20,1.013,0.9982,1.002);
 -- one row per tube type; Q0..Q4 scale bands (one decade), SKTF scale division per band; a device fits when its scale
@@ -155,33 +174,37 @@ INSERT INTO MB_Messstoff VALUES (1,'Luft',20,1.013,0.001205,0.01813),(2,'Wasser'
 CREATE TABLE Skalenbereich (ID INT PRIMARY KEY, Nr_Messr_Typ INT, F_oben DOUBLE, F_unten DOUBLE, FQ1_oben DOUBLE, FQ1_unten DOUBLE, Q0 DOUBLE, Q1 DOUBLE, Q2 DOUBLE, Q3 DOUBLE, Q4 DOUBLE,
  Design1 DOUBLE, Design2 DOUBLE, Design3 DOUBLE, Design4 DOUBLE, SKTF1 DOUBLE, SKTF2 DOUBLE, SKTF3 DOUBLE, SKTF4 DOUBLE);
 INSERT INTO Skalenbereich VALUES (1,1,1,1,2.5,1,1,1.6,2.5,4,10,1,2,3,4,0.05,0.1,0.1,0.2),(2,2,1,1,2.5,1,1,1.6,2.5,4,10,1,2,3,4,0.05,0.1,0.1,0.2);
--- float materials allowed per model (Nr_Modell = Modelle.ID) and phase, with the model's density (g/cm³) and viscosity (mPas) limits
+-- float materials allowed per model (Nr_Modell = Modelle.ID) and phase, with the model's density (g/cm³) and viscosity (mPas) limits;
+-- RAKD (2) and RAGM (3, sized from the RAKD combinations) take the material-2 floats
 CREATE TABLE Ausw_gas (ID INT PRIMARY KEY, Nr_Modell INT, Nr_SWK_Werkstoff INT, min_Dichte DOUBLE, max_Dichte DOUBLE, max_Viskositaet DOUBLE);
-INSERT INTO Ausw_gas VALUES (1,1,1,0.0005,0.05,1),(2,2,1,0.0005,0.05,1),(3,3,1,0.0005,0.05,1),(4,4,2,0.0005,0.05,1),(5,5,2,0.0005,0.05,1),(6,6,2,0.0005,0.05,1),
+INSERT INTO Ausw_gas VALUES (1,1,1,0.0005,0.05,1),(2,2,2,0.0005,0.05,1),(3,3,2,0.0005,0.05,1),(4,4,2,0.0005,0.05,1),(5,5,2,0.0005,0.05,1),(6,6,2,0.0005,0.05,1),
 (7,7,2,0.0005,0.05,1),(8,8,2,0.0005,0.05,1),(9,9,2,0.0005,0.05,1);
 CREATE TABLE Ausw_fl LIKE Ausw_gas;
-INSERT INTO Ausw_fl VALUES (1,1,1,0.5,2,100),(2,2,1,0.5,2,100),(3,3,1,0.5,2,100),(4,4,2,0.5,2,50),(5,5,2,0.5,2,50),(6,6,2,0.5,2,50),
+INSERT INTO Ausw_fl VALUES (1,1,1,0.5,2,100),(2,2,2,0.5,2,100),(3,3,2,0.5,2,100),(4,4,2,0.5,2,50),(5,5,2,0.5,2,50),(6,6,2,0.5,2,50),
 (7,7,2,0.5,2,50),(8,8,2,0.5,2,50),(9,9,2,0.5,2,50);
 CREATE TABLE Grenzwerte (ID INT PRIMARY KEY, Grenzwert VARCHAR(20), GAS DOUBLE);
 INSERT INTO Grenzwerte VALUES (1,'mc20ma',1),(2,'kd20ma',1);
 CREATE TABLE Einh_Mess_Umf (ID INT PRIMARY KEY, Bezeichnung VARCHAR(30));
 INSERT INTO Einh_Mess_Umf VALUES (1,'Betriebszustand');
+-- RAGR's sizes (6-8) and connection (4) have 1-character codes: its MS code holds the tube at 7-11, after model, size and connection
 CREATE TABLE Nennweite (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung VARCHAR(30), Anzeige_reihe INT);
-INSERT INTO Nennweite VALUES (1,'010','DN10',1),(2,'015','DN15',2),(3,'025','DN25',3),(4,'040','DN40',4),(5,'050','DN50',5);
+INSERT INTO Nennweite VALUES (1,'010','DN10',1),(2,'015','DN15',2),(3,'025','DN25',3),(4,'040','DN40',4),(5,'050','DN50',5),
+(6,'4','DN4',6),(7,'6','DN6',7),(8,'8','DN8',8);
 -- Druck: pressure rating (bar)
 CREATE TABLE Prozessanschl (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VARCHAR(60), Bezeichnung_E VARCHAR(60), Bezeichnung_F VARCHAR(60), Anzeige_reihe INT, Druck DOUBLE);
 INSERT INTO Prozessanschl VALUES (1,'F4','Flansch PN40','flange PN40','bride PN40',1,40),(2,'G6','Innengewinde PN16','female thread PN16','taraudage PN16',2,16),
-(3,'S1','Schlauchanschluss PN10','hose connection PN10','raccord tuyau PN10',3,10);
+(3,'S1','Schlauchanschluss PN10','hose connection PN10','raccord tuyau PN10',3,10),(4,'S','Schlauchtülle PN10','hose nozzle PN10','embout cannelé PN10',4,10);
 CREATE TABLE Anzeigeteil (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VARCHAR(60), Bezeichnung_E VARCHAR(60), Bezeichnung_F VARCHAR(60), Anzeige_reihe INT, standard BIT(1),
  U1 INT, U2 INT, U3 INT, T1 INT, T2 INT, T3 INT);
 INSERT INTO Anzeigeteil VALUES (1,'A0','Zeiger lokal','local pointer','aiguille locale',1,1,0,0,0,0,0,0),
 (2,'A1','Zeiger mit Grenzwertschalter','pointer with limit switch','aiguille avec contact',2,0,1,0,0,1,0,0),(3,'E0','Elektronik 4-20 mA','electronics 4-20 mA','électronique 4-20 mA',3,0,1,1,0,1,1,0);
 CREATE TABLE Gehaeuse (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VARCHAR(60), Bezeichnung_E VARCHAR(60), Bezeichnung_F VARCHAR(60), Anzeige_reihe INT, standard BIT(1), Max_temp DOUBLE);
 INSERT INTO Gehaeuse VALUES (1,'AL','Aluminium','aluminium','aluminium',1,1,200),(2,'SS','Edelstahl','stainless steel','acier inox',2,0,300);
+-- 3-character codes: in the glass MS code they fill 15-17 (after connection and fitting material) up to the tube at 18
 CREATE TABLE Geraeteausf (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VARCHAR(60), Bezeichnung_E VARCHAR(60), Bezeichnung_F VARCHAR(60), Anzeige_reihe INT, standard BIT(1),
  Vordruckregler BIT(1), gegendruckregler BIT(1));
-INSERT INTO Geraeteausf VALUES (1,'N','ohne Regler','without controller','sans régulateur',1,1,0,0),(2,'V','mit Vordruckregler','with upstream controller','avec régulateur amont',2,0,1,0),
-(3,'G','mit Gegendruckregler','with back-pressure controller','avec régulateur aval',3,0,0,1);
+INSERT INTO Geraeteausf VALUES (1,'NNN','ohne Regler','without controller','sans régulateur',1,1,0,0),(2,'VDR','mit Vordruckregler','with upstream controller','avec régulateur amont',2,0,1,0),
+(3,'GDR','mit Gegendruckregler','with back-pressure controller','avec régulateur aval',3,0,0,1);
 CREATE TABLE Hilfsenerg_Ausg (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VARCHAR(60), Bezeichnung_E VARCHAR(60), Bezeichnung_F VARCHAR(60), Anzeige_reihe INT, standard BIT(1));
 INSERT INTO Hilfsenerg_Ausg VALUES (1,'N','ohne','none','sans',1,1),(2,'E','24 V DC, 4-20 mA','24 V DC, 4-20 mA','24 V DC, 4-20 mA',2,1);
 CREATE TABLE Skalenausf (ID INT PRIMARY KEY, Code VARCHAR(10), Bezeichnung_D VARCHAR(60), Bezeichnung_E VARCHAR(60), Bezeichnung_F VARCHAR(60), Anzeige_reihe INT);
@@ -248,43 +271,43 @@ INSERT INTO Modell_MC_Tab_1_A (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr
 (47,18,3,2,5,1,1,1,1,1,42,1.0,0,0),
 (48,18,3,2,5,3,1,1,1,0,42,0.5,0,0);
 INSERT INTO Modell_KD_Tab_1_A (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
-(1,1,1,2,2,1,1,1,1,1,42,1.0,0,0),
-(2,1,1,2,2,1,1,1,2,1,42,1.0,1,0),
-(3,2,2,2,3,1,1,1,1,1,42,1.0,0,0),
-(4,2,2,2,3,1,1,1,2,1,42,1.0,1,0),
-(5,3,3,2,4,1,1,1,1,1,42,1.0,0,0),
-(6,3,3,2,4,1,1,1,2,1,42,1.0,1,0),
-(7,4,1,2,2,1,1,1,1,1,42,1.0,0,0),
-(8,4,1,2,2,1,1,1,2,1,42,1.0,1,0),
-(9,5,2,2,3,1,1,1,1,1,42,1.0,0,0),
-(10,5,2,2,3,1,1,1,2,1,42,1.0,1,0),
-(11,6,3,2,4,1,1,1,1,1,42,1.0,0,0),
-(12,6,3,2,4,1,1,1,2,1,42,1.0,1,0),
-(13,13,1,2,2,1,1,1,1,1,42,1.0,0,0),
-(14,13,1,2,2,1,1,1,2,1,42,1.0,1,0),
-(15,14,2,2,3,1,1,1,1,1,42,1.0,0,0),
-(16,14,2,2,3,1,1,1,2,1,42,1.0,1,0),
-(17,15,3,2,4,1,1,1,1,1,42,1.0,0,0),
-(18,15,3,2,4,1,1,1,2,1,42,1.0,1,0),
-(19,16,1,2,2,1,1,1,1,1,42,1.0,0,0),
-(20,16,1,2,2,1,1,1,2,1,42,1.0,1,0),
-(21,17,2,2,3,1,1,1,1,1,42,1.0,0,0),
-(22,17,2,2,3,1,1,1,2,1,42,1.0,1,0),
-(23,18,3,2,4,1,1,1,1,1,42,1.0,0,0),
-(24,18,3,2,4,1,1,1,2,1,42,1.0,1,0);
+(1,25,7,2,2,1,1,1,1,1,42,1.0,0,0),
+(2,25,7,2,2,1,1,1,2,1,42,1.0,1,0),
+(3,26,8,2,3,1,1,1,1,1,42,1.0,0,0),
+(4,26,8,2,3,1,1,1,2,1,42,1.0,1,0),
+(5,27,9,2,4,1,1,1,1,1,42,1.0,0,0),
+(6,27,9,2,4,1,1,1,2,1,42,1.0,1,0),
+(7,28,7,2,2,1,1,1,1,1,42,1.0,0,0),
+(8,28,7,2,2,1,1,1,2,1,42,1.0,1,0),
+(9,29,8,2,3,1,1,1,1,1,42,1.0,0,0),
+(10,29,8,2,3,1,1,1,2,1,42,1.0,1,0),
+(11,30,9,2,4,1,1,1,1,1,42,1.0,0,0),
+(12,30,9,2,4,1,1,1,2,1,42,1.0,1,0),
+(13,31,7,2,2,1,1,1,1,1,42,1.0,0,0),
+(14,31,7,2,2,1,1,1,2,1,42,1.0,1,0),
+(15,32,8,2,3,1,1,1,1,1,42,1.0,0,0),
+(16,32,8,2,3,1,1,1,2,1,42,1.0,1,0),
+(17,33,9,2,4,1,1,1,1,1,42,1.0,0,0),
+(18,33,9,2,4,1,1,1,2,1,42,1.0,1,0),
+(19,34,7,2,2,1,1,1,1,1,42,1.0,0,0),
+(20,34,7,2,2,1,1,1,2,1,42,1.0,1,0),
+(21,35,8,2,3,1,1,1,1,1,42,1.0,0,0),
+(22,35,8,2,3,1,1,1,2,1,42,1.0,1,0),
+(23,36,9,2,4,1,1,1,1,1,42,1.0,0,0),
+(24,36,9,2,4,1,1,1,2,1,42,1.0,1,0);
 INSERT INTO Modell_GR_A (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
-(1,7,4,1,1,3,1,1,1,1,0,0.0,0,0),
-(2,8,5,1,2,3,1,1,1,1,0,0.0,0,0),
-(3,9,6,1,3,3,1,1,1,1,0,0.0,0,0),
-(4,10,4,1,1,3,1,1,1,1,0,0.0,0,0),
-(5,11,5,1,2,3,1,1,1,1,0,0.0,0,0),
-(6,12,6,1,3,3,1,1,1,1,0,0.0,0,0),
-(7,19,4,1,1,3,1,1,1,1,0,0.0,0,0),
-(8,20,5,1,2,3,1,1,1,1,0,0.0,0,0),
-(9,21,6,1,3,3,1,1,1,1,0,0.0,0,0),
-(10,22,4,1,1,3,1,1,1,1,0,0.0,0,0),
-(11,23,5,1,2,3,1,1,1,1,0,0.0,0,0),
-(12,24,6,1,3,3,1,1,1,1,0,0.0,0,0);
+(1,7,4,1,6,4,1,1,1,1,0,0.0,0,0),
+(2,8,5,1,7,4,1,1,1,1,0,0.0,0,0),
+(3,9,6,1,8,4,1,1,1,1,0,0.0,0,0),
+(4,10,4,1,6,4,1,1,1,1,0,0.0,0,0),
+(5,11,5,1,7,4,1,1,1,1,0,0.0,0,0),
+(6,12,6,1,8,4,1,1,1,1,0,0.0,0,0),
+(7,19,4,1,6,4,1,1,1,1,0,0.0,0,0),
+(8,20,5,1,7,4,1,1,1,1,0,0.0,0,0),
+(9,21,6,1,8,4,1,1,1,1,0,0.0,0,0),
+(10,22,4,1,6,4,1,1,1,1,0,0.0,0,0),
+(11,23,5,1,7,4,1,1,1,1,0,0.0,0,0),
+(12,24,6,1,8,4,1,1,1,1,0,0.0,0,0);
 INSERT INTO Modell_GG (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
 (1,0,4,1,1,3,1,1,1,1,0,0.0,0,0),
 (2,0,5,1,2,3,1,1,1,1,0,0.0,0,0),
