@@ -1,4 +1,4 @@
-' Canias order processing (J16): in tray mode (SAPAUTO=1) the timer runs Canias_RUN over the
+' Canias order processing: in tray mode (SAPAUTO=1) the timer runs Canias_RUN over the
 ' waiting orders of the order table (MariaDB stand-in, canias.sql) and writes the results back;
 ' Button13 appends the current calculation; the tray menu.
 Imports System.Data.Odbc
