@@ -28,6 +28,7 @@ Public Class SaveTests
         f.TB_DBL_Bearbeiter.Text = ""
         f.BT_Load.PerformClick()
         Assert.Equal("Beispiel,calc1,calc2", Namen())
+        Assert.Equal("RAMC15M1M1G", f.LI_0.Text)
         f.CB_Laden.SelectedIndex = f.CB_Laden.FindStringExact("calc1")
         Assert.Equal(SheetTests.E.Modell_code, f.LI_0.Text)
         f.B_ende.PerformClick()

@@ -216,8 +216,10 @@ l0:     MsgBox("Fehler beim Laden")
         Laden = True
         Lader_ok = True
         Anbinden_Tab_Berechnung()
-        CB_Laden.DataSource = DataView_Tab_Berechnung
+        ' DisplayMember before DataSource, as for CB_Bezug_gas_rel: under Mono the binding already
+        ' selects the first name, and the filter needs its text.
         CB_Laden.DisplayMember = "Suche"
+        CB_Laden.DataSource = DataView_Tab_Berechnung
         ' With no saved records nothing is shown, and BT_Load stays enabled.
         If DataView_Tab_Berechnung.Count > 0 Then
             info4.Visible = True
