@@ -446,7 +446,7 @@ Partial Public Class Form1
                 AW_Anschluss.Left = 8 : AW_Anschluss.Top = 56
                 AWL_Armatur.Top = 40 : AW_Armatur.Top = 56
                 AWL_Skalenausf.Left = 8 : AWL_Skalenausf.Top = 102
-                AW_Skalenausf.Top = 102
+                AW_Skalenausf.Left = 120 : AW_Skalenausf.Top = 102
                 AWL_Anzeigeteil.Visible = False : AW_Anzeigeteil.Visible = False
                 AW_Gehäuse.Visible = False : AWL_Gehäuse.Visible = False
                 AW_HIAUS.Visible = False : AWL_HiAus.Visible = False
@@ -462,7 +462,7 @@ Partial Public Class Form1
 
             Case "RAGR", "QK", "QKE", "QI/QIV"
                 AWL_Skalenausf.Left = 8 : AWL_Skalenausf.Top = 102
-                AW_Skalenausf.Top = 102
+                AW_Skalenausf.Left = 120 : AW_Skalenausf.Top = 102
                 AWL_Anzeigeteil.Visible = False : AW_Anzeigeteil.Visible = False
                 AW_Gehäuse.Visible = False : AWL_Gehäuse.Visible = False
                 AW_HIAUS.Visible = False : AWL_HiAus.Visible = False
