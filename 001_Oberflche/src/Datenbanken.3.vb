@@ -120,7 +120,7 @@ Partial Module Datenbanken
                     End If
                     DRP_Eingabe.Medium_such_Visk = abrox(DRP_Eingabe.Temperatur_Bezug, Temp_ku, Temp_go, Viskositaet, Viskositaet_gd)
                     DRP_Eingabe.Medium_Sat_Dampfdruck = abrox(DRP_Eingabe.Temperatur_Bezug, Temp_ku, Temp_go, DPS_ku, DPS_go)
-                    DRP_Eingabe.Medium_Such_Dichte = abrox(DRP_Eingabe.Temperatur_Bezug, Temp_ku, Temp_go, Dichte, Dichte_gd)
+                    If DRP_Eingabe.Messstoff_Gas <> True Then DRP_Eingabe.Medium_Such_Dichte = abrox(DRP_Eingabe.Temperatur_Bezug, Temp_ku, Temp_go, Dichte, Dichte_gd)
                 Else
                     DRP_Eingabe.Medium_Such_Dichte_IN = 0
                 End If
@@ -140,6 +140,8 @@ Fehlermeldung:
         DRP_Eingabe.Medium_Sat_Dampfdruck = 0
         DRP_Eingabe.Dichte_IN = 0
         DRP_Eingabe.Dichte = 0
+        DRP_Eingabe.Medium_Such_Dichte = 0
+        DRP_Eingabe.Medium_such_Visk = 0
         Return Fehler
     End Function
     Public Sub suche_Medium_Kenndaten(ByVal Bez As String, ByVal SuchTemperatur As Double, ByVal Ist_gas As Boolean)
