@@ -236,7 +236,7 @@ L0:
 		'-------------------------------------
 		GE3_Tabelle = Dataset_DRP.Tables("TAB_Canias2")
 		Neue_Zeile = GE3_Tabelle.NewRow
-		Neue_Zeile.Item("CLIENT") = "0$"
+		Neue_Zeile.Item("CLIENT") = "00"
 		Neue_Zeile.Item("COMPANY") = "01"
 		Neue_Zeile.Item("DOCTYPE") = "02"
 		Neue_Zeile.Item("ITEMNUM") = 99
@@ -325,8 +325,8 @@ L0:
 		' an empty string once the start lies past the end, so an 80-character message fills the
 		' first column and leaves the other two as a single space.
 		Neue_Zeile.Item("Error_Memory_Meldungen") = " " & Mid(Error_Memory_Meldungen.Trim, 1, 100) ' Error-Code im Memory
-		Neue_Zeile.Item("Error_Memory_Meldungen2") = " " & Mid(Error_Memory_Meldungen.Trim, 100, 100) ' Error-Code im Memory
-		Neue_Zeile.Item("Error_Memory_Meldungen3") = " " & Mid(Error_Memory_Meldungen, 200, 100) ' Error-Code im Memory
+		Neue_Zeile.Item("Error_Memory_Meldungen2") = " " & Mid(Error_Memory_Meldungen.Trim, 101, 100) ' Error-Code im Memory
+		Neue_Zeile.Item("Error_Memory_Meldungen3") = " " & Mid(Error_Memory_Meldungen.Trim, 201, 100) ' Error-Code im Memory
 		Neue_Zeile.Item("DRP_Berechnung_SKAW") = DRP_Berechnung.SKAW
 		Neue_Zeile.Item("DRP_Berechnung_SKEW") = DRP_Berechnung.SKEW
 		Neue_Zeile.Item("DRP_Berechnung_Teiler") = DRP_Berechnung.Teiler
