@@ -148,10 +148,13 @@ Partial Module Datenbanken
             Dataview_XML_Eingabe.Item(0).Row.Item("RM_Amount") = "" & DRP_Eingabe.DBE_Stück
 
             ' The 20 mA values are written only when that input is visible. Otherwise the RM_20ma
-            ' columns keep their previous values, because xml_löschen does not clear them.
+            ' columns are set to 0 and an empty unit here, because xml_löschen does not clear them.
             If DRP_Eingabe.DBE_20mA_visible = True Then
                 Dataview_XML_Eingabe.Item(0).Row.Item("RM_20ma") = DRP_Eingabe.DBE_20mA
                 Dataview_XML_Eingabe.Item(0).Row.Item("RM_20ma_Unit") = "" & DRP_Eingabe.DBE_20mA_Einheit
+            Else
+                Dataview_XML_Eingabe.Item(0).Row.Item("RM_20ma") = 0
+                Dataview_XML_Eingabe.Item(0).Row.Item("RM_20ma_Unit") = ""
             End If
 
             Dataview_XML_Eingabe.Item(0).Row.Item("RM_Options") = "" & DRP_Eingabe.DBE_Optionen 'nur die options
