@@ -354,7 +354,7 @@ Partial Module Datenbanken
     End Sub
 
     ''' <summary>
-    ''' 1 to 3 give that many optional decimals, e.g. format_XML(3) turns 0.12345 into "0.123" and
+    ''' 1 to 6 give that many optional decimals, e.g. format_XML(3) turns 0.12345 into "0.123" and
     ''' 2.5 into "2.5". Values outside 1 to 6 fall back to seven decimals.
     ''' </summary>
     Public Function format_XML(ByVal nachkomma As Integer) As String
@@ -366,11 +366,11 @@ Partial Module Datenbanken
             Case 3
                 Return "#0.###"
             Case 4
-                Return "#0.#####"
+                Return "#0.####"
             Case 5
-                Return "#0.######"
+                Return "#0.#####"
             Case 6
-                Return "#0.#######"
+                Return "#0.######"
             Case Else
                 Return "#0.#######"
         End Select
