@@ -40,8 +40,8 @@ Module Fenberix
 
 		' The filter stays set on the shared view after this sub returns.
 		Dataview_FENBERIX_Modelle.RowFilter = "ID = " & Modell_ID.ToString
-		' Execution continues after the message.
-		If Dataview_FENBERIX_Modelle.Count = 0 Then MsgBox("Fehler kein Datensatz zu ID:" & Modell_ID.ToString)
+		' Execution stops after the message.
+		If Dataview_FENBERIX_Modelle.Count = 0 Then MsgBox("Fehler kein Datensatz zu ID:" & Modell_ID.ToString) : Exit Sub
 
 		Dim p2_fl As Double 'max p2
 		Dim lfd_nr As Integer
@@ -218,7 +218,7 @@ Module Fenberix
 	Public Sub RM_Berechne_Modell_gas(ByVal Modell_ID As Integer, ByVal Dichte_bezug As Double)
 
 		Dataview_FENBERIX_Modelle.RowFilter = "ID = " & Modell_ID.ToString
-		If Dataview_FENBERIX_Modelle.Count = 0 Then MsgBox("Fehler kein Datensatz zu ID:" & Modell_ID.ToString)
+		If Dataview_FENBERIX_Modelle.Count = 0 Then MsgBox("Fehler kein Datensatz zu ID:" & Modell_ID.ToString) : Exit Sub
 
 		Dim p2_fl As Double 'max p2
 		Dim lfd_nr As Integer
@@ -357,10 +357,10 @@ Module Fenberix
 	End Sub
 
 	Public Function rd(ByVal wert As Double, ByVal NK As Integer) As Double
-		' The added 10^(-NK-1) pushes a midpoint past it before Math.Round, which would otherwise
-		' round to even. Example: rd(2.5, 0) rounds 2.6 and gives 3, where Math.Round(2.5) gives
+		' The added half unit before Math.Floor rounds a midpoint up, where Math.Round would
+		' round to even. Example: rd(2.5, 0) floors 3.0 and gives 3, where Math.Round(2.5) gives
 		' 2.
-		rd = (System.Math.Round((wert + (10 ^ (-NK - 1))) * (10 ^ NK))) / (10 ^ NK)
+		rd = (System.Math.Floor(wert * (10 ^ NK) + 0.5)) / (10 ^ NK)
 	End Function
 
 End Module
