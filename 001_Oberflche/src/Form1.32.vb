@@ -222,17 +222,16 @@ Partial Public Class Form1
 
 
                 If Medium_vorhanden(DRP_Eingabe.Messstoff_TXT) Then
+                    ' Runs before the medium presets, as on the liquid tab, so the default row
+                    ' gives Qmax and the units and the medium's pressure and temperature stay. It
+                    ' also leaves Start_ok False.
+                    Grundeinstellung_Einheiten(True) '(Dataview)
                     DRP_Eingabe.Medium_Hand = False
                     IB_Temp_gas.Text = DRP_Eingabe.Messstoff_Vorgabe_Temp.ToString
                     IB_Druck_gas.Text = DRP_Eingabe.Messstoff_Vorgabe_Druck.ToString
                     Werte_prüfen_temp(DRP_Eingabe.Messstoff_Gas)
                     Medium_db_Abgleich()
                     Auswahlliste_anbinden_bezug()
-                    ' Runs after the medium presets, so the pressure, temperature and Qmax of the
-                    ' default row replace the values just taken from the medium. On the liquid tab
-                    ' the defaults are loaded before the medium presets instead. It also leaves
-                    ' Start_ok False.
-                    Grundeinstellung_Einheiten(True) '(Dataview)
                 End If
                 IB_Viskosität_gas.Enabled = False
                 IB_Dichte_gas.Enabled = False
@@ -376,7 +375,11 @@ L0:
         Auswahllisten_Aktualisieren()
         Modelle_Auswählen()
         If DRP_Eingabe.Modell = "" Then
-            Bild_fl.Image = ImageList1.Images(9)
+            If DRP_Eingabe.Messstoff_Gas Then
+                Bild_gas.Image = ImageList1.Images(9)
+            Else
+                Bild_fl.Image = ImageList1.Images(9)
+            End If
             PictureBox1.Visible = False
         End If
         If DRP_Eingabe.Messstoff_Gas Then
