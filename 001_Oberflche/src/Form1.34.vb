@@ -53,6 +53,10 @@ Partial Public Class Form1
         If Sprache = 1 Then CB_Bezug_gas.DisplayMember = "Bezeichnung_E"
         If Sprache = 2 Then CB_Bezug_gas.DisplayMember = "Bezeichnung_F"
 
+        If Sprache = 0 Then CB_Bezug_gas_rel.DisplayMember = "Bezeichnung_D"
+        If Sprache = 1 Then CB_Bezug_gas_rel.DisplayMember = "Bezeichnung_E"
+        If Sprache = 2 Then CB_Bezug_gas_rel.DisplayMember = "Bezeichnung_F"
+
         If Sprache = 0 Then CB_Bezug_fl.DisplayMember = "Bezeichnung_D"
         If Sprache = 1 Then CB_Bezug_fl.DisplayMember = "Bezeichnung_E"
         If Sprache = 2 Then CB_Bezug_fl.DisplayMember = "Bezeichnung_F"
@@ -373,10 +377,10 @@ Partial Public Class Form1
                         ' Val reads the leading number of the text, so "3" gives 3 and text
                         ' without a leading digit gives 0. Only the gas handler stores Bezugs_nr.
                         DRP_Eingabe.Bezugs_nr = CInt(Val(uss))
+                        ' A reference with Nr_Einheit 3 gives the filter "Umrechnung =3". The
+                        ' Count test below runs on the view as newly filtered.
+                        Dataview_DF.RowFilter = "Umrechnung =" + Trim(uss)
                         If Dataview_DF.Count > 0 Then
-                            ' A reference with Nr_Einheit 3 gives the filter "Umrechnung =3". The
-                            ' Count test above runs on the view as it is currently filtered.
-                            Dataview_DF.RowFilter = "Umrechnung =" + Trim(uss)
                             ' After a refilter the first unit of the new group is selected; an
                             ' index of 0 or -1 is left as it is.
                             If CB_DF_Einheit_gas.SelectedIndex > 0 Then CB_DF_Einheit_gas.SelectedIndex = 0
