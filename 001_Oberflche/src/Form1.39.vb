@@ -157,16 +157,17 @@ Partial Public Class Form1
         If DRP_Eingabe.Medium_Hand Then
             '============================================================================================================
             KundeIB = True
+            Dim Dichte_Wert As Double
             '============================================================================================================
 
             If SetupVAR.Kalibrierhaus Then
                 If IB_Dichte_IN_gas.Text <> "" Then
-                    ' Double.Parse uses the current culture and throws on text that is not a
-                    ' number; an empty field is skipped and keeps the old value.
-                    DRP_Eingabe.Dichte_IN = Double.Parse(IB_Dichte_IN_gas.Text)
+                    ' Double.TryParse uses the current culture; text that is not a number and an
+                    ' empty field are skipped and keep the old value.
+                    If Double.TryParse(IB_Dichte_IN_gas.Text, Dichte_Wert) Then DRP_Eingabe.Dichte_IN = Dichte_Wert
                 End If
                 If IB_Dichte_gas.Text <> "" Then
-                    DRP_Eingabe.Dichte = Double.Parse(IB_Dichte_gas.Text)
+                    If Double.TryParse(IB_Dichte_gas.Text, Dichte_Wert) Then DRP_Eingabe.Dichte = Dichte_Wert
                 End If
                 ' In Kalibrierhaus mode a typed Dichte_IN is kept; it and Dichte_rel are derived
                 ' only when Dichte_IN is zero, e.g. when its field was left empty.
@@ -182,7 +183,7 @@ Partial Public Class Form1
                 standard.Fülle_textbox_sig(IB_Dichte_rel_gas, DRP_Eingabe.Dichte_rel, Format_sig_Dichte)
             Else
                 If IB_Dichte_gas.Text <> "" Then
-                    DRP_Eingabe.Dichte = Double.Parse(IB_Dichte_gas.Text)
+                    If Double.TryParse(IB_Dichte_gas.Text, Dichte_Wert) Then DRP_Eingabe.Dichte = Dichte_Wert
                 End If
                 ' Outside Kalibrierhaus mode both derived densities are always recomputed from
                 ' Dichte, overwriting anything typed into their fields.
@@ -454,6 +455,7 @@ Partial Public Class Form1
         ' Opens a modal inspector over the whole dataset.
         Dim dsi As New DataSetSherlock.DataSetInspector(Dataset_DRP)
         dsi.ShowDialog()
+        dsi.Dispose()
     End Sub
 
     Private Sub BT_Berechnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Berechnen.Click
@@ -557,7 +559,7 @@ Partial Public Class Form1
         ' Reihe was numbered 0, 1, 2 … by sort position above, so this filter keeps just the
         ' top-ranked row for the list.
         Dataview_Anzeige.RowFilter = "Reihe=0"              ' Set filter to zeile 0 that is the max Value 
-        Call Aktualisiere_Auswahl()
+        If Dataview_Anzeige.Count > 0 Then Call Aktualisiere_Auswahl()
         Tab2.Enabled = True
         Tab3.Enabled = False
         Tab4.Enabled = False
