@@ -368,13 +368,13 @@ Partial Public Class Form1
 Einde:
         End If
 
-        ' This reads row 0 of Dataview_Anzeige, not the matched row. Only SKT_Typ 3 leaves the
+        ' This reads the first row matching the selected entry. Only SKT_Typ 3 leaves the
         ' model code button as set above. Types 1 and 2 add messages 8 and 9, any other value just
         ' clears the messages, and all of these disable the button.
-        If Dataview_Anzeige(0).Row.Item("SKT_Typ") <> 3 Then
+        If dataview_Anzeige2(0).Row.Item("SKT_Typ") <> 3 Then
             Meldungen_Löschen()
-            If Dataview_Anzeige(0).Row.Item("SKT_Typ") = 1 Then Meldungen_Anzeigen(8, 0, 0)
-            If Dataview_Anzeige(0).Row.Item("SKT_Typ") = 2 Then Meldungen_Anzeigen(9, 0, 0)
+            If dataview_Anzeige2(0).Row.Item("SKT_Typ") = 1 Then Meldungen_Anzeigen(8, 0, 0)
+            If dataview_Anzeige2(0).Row.Item("SKT_Typ") = 2 Then Meldungen_Anzeigen(9, 0, 0)
             Meldungen_Fenster_aktiv()
             BT_Modell_Code.Enabled = False
         End If
