@@ -181,10 +181,11 @@ Partial Public Class Form1
         ' checks or messages.
         If Canias_Betrieb = False Then
             If Laden = False Then
+                If Not Double.TryParse(IB_Temp_gas.Text.Trim, Nothing) Then Exit Sub
                 If DRP_Eingabe.Medium_Hand = False Then
 
-                    ' Double.Parse throws on empty or non-numeric text, and nothing in this
-                    ' handler catches it.
+                    ' Double.Parse throws on empty or non-numeric text, so the text is checked
+                    ' before this branch.
                     DRP_Eingabe.Temperatur = Double.Parse(IB_Temp_gas.Text.Trim)
                     rechenroutinen.Temp_umrechnung(DRP_Eingabe.Temperatur, DRP_Eingabe.Temperatur_Einheit)
 
@@ -246,6 +247,7 @@ Partial Public Class Form1
 
                 INFO_Status(1, "")
 
+                If Not Double.TryParse(IB_Temp_fl.Text.Trim, Nothing) Then Exit Sub
                 If DRP_Eingabe.Medium_Hand = False Then
                     DRP_Eingabe.Temperatur = Double.Parse(IB_Temp_fl.Text.Trim)
                     rechenroutinen.Temp_umrechnung(DRP_Eingabe.Temperatur, DRP_Eingabe.Temperatur_Einheit)
@@ -321,8 +323,8 @@ Partial Public Class Form1
     Private Sub TB_DBL_20mA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_DBL_20mA.LostFocus
         Dim daten_wert As Double
 
-        ' Double.Parse uses the current culture and throws on empty or non-numeric text.
-        daten_wert = Double.Parse(TB_DBL_20mA.Text.Trim)
+        ' Double.TryParse uses the current culture; empty or non-numeric text ends the handler.
+        If Not Double.TryParse(TB_DBL_20mA.Text.Trim, daten_wert) Then Exit Sub
 
         ' Both checks compare the value as typed, so at most one applies, and the text is clamped
         ' to the range. For example, 50 with a range of 100 to 200 becomes 100.
@@ -340,7 +342,7 @@ Partial Public Class Form1
             Meldungen_Fenster_aktiv()
         End If
 
-        ' Runs on every exit from the box, whether or not the value was clamped.
+        ' Runs on every exit from the box with a numeric value, whether or not it was clamped.
         Druck_daten_eintragen()
 
     End Sub
