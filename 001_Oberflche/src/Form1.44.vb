@@ -271,10 +271,12 @@ Partial Public Class Form1
     Private Sub B_Uebernehmen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Uebernehmen.Click
         info3.Visible = False
         Try
-            ' Any exception from Update is discarded. The panel and buttons below are reset
-            ' whether or not the write succeeded.
+            ' If Update fails, the message is shown and the panel and buttons below are left
+            ' as they are.
             DataAdapter_drp.Update(Dataset_DRP, "TAB_Berechnung")
-        Catch
+        Catch ex As Exception
+            MsgBox("Error  save data: " & ex.Message)
+            Exit Sub
         End Try
         druck_buttons(False)
         BT_Delete.Enabled = False
