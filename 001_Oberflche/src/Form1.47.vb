@@ -119,7 +119,7 @@ Partial Public Class Form1
                 DRP_Eingabe.Druck_ÜD_ID = 3
         End Select
         If DRP_Eingabe.Messstoff_Gas Then
-            ergeb_Zeile.Item("IB") = True
+            ergeb_Zeile.Item("IB") = False
         Else
             ergeb_Zeile.Item("IB") = True
         End If
@@ -383,6 +383,7 @@ L17:
         xml_einfügen()
         If xml_name = "" Then xml_name = "standard" : xml_counter = 1
         xml_name = InputBox("?", "save as ?", xml_name & "-" & Str(xml_counter).Trim)
+        If xml_name = "" Then Exit Sub
         xml_counter = xml_counter + 1
         Dataset_IO.WriteXml(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\" & xml_name & ".xml")
         ' After saving, a "-" suffix is cut at the first dash so the next proposal counts on.
