@@ -19,9 +19,9 @@ Partial Public Class Form1
                 If IB_Dichte_IN_gas.Text <> "" Then DRP_Eingabe.Dichte_IN = Double.Parse(IB_Dichte_IN_gas.Text)
                 If IB_Dichte_gas.Text <> "" Then DRP_Eingabe.Dichte = Double.Parse(IB_Dichte_gas.Text)
                 ' The operating density is derived from the reference density only when the
-                ' operating box holds 0 and a reference density is set. A typed non-zero operating
-                ' value is kept as entered.
-                If CDbl(IB_Dichte_gas.Text) = 0 And DRP_Eingabe.Dichte_IN <> 0 Then
+                ' operating box holds 0 or is empty and a reference density is set. A typed non-zero
+                ' operating value is kept as entered.
+                If (IB_Dichte_gas.Text = "" OrElse CDbl(IB_Dichte_gas.Text) = 0) And DRP_Eingabe.Dichte_IN <> 0 Then
                     ' This divides by the same factor that SAP_Werte_uebertragen multiplies by to
                     ' get Dichte_IN from Dichte. Both places must use the same
                     ' Umrechnung_Norm_Betrieb arguments, or the two directions no longer invert
@@ -111,6 +111,7 @@ Partial Public Class Form1
         ' The first Fill creates the "canias" table and its columns if the dataset lacks them.
         ' Clear then drops rows left from an earlier run, because Fill adds to existing rows
         ' rather than replacing them.
+        Try
         DAText.Fill(Dataset_DRP, "canias")
         Dataset_DRP.Tables("canias").Clear()
         'die Datenbank abfragen
@@ -287,11 +288,13 @@ Partial Public Class Form1
 
             Next
         End If
+        Finally
         DAText.Dispose()
         OleDbCommandBuilder1.Dispose()
         Canias_DB_aktiv = False
         Canias_start.Enabled = True
         Canias_run_aktiv = False
+        End Try
     End Sub
 
     Private Sub Kunde_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
