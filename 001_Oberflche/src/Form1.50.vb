@@ -343,9 +343,9 @@ Partial Public Class Form1
                 If IB_Dichte_gas.Text <> "" Then
                     DRP_Eingabe.Dichte = Double.Parse(IB_Dichte_gas.Text)
                 End If
-                If (CDbl(IB_Dichte_gas.Text) = 0) And (DRP_Eingabe.Dichte_rel <> 0) Then
+                If (IB_Dichte_gas.Text = "" OrElse CDbl(IB_Dichte_gas.Text) = 0) And (DRP_Eingabe.Dichte_rel <> 0) Then
                     ' The derived density is only filled in when the operating density box reads 0
-                    ' and a relative density exists. CDbl needs that box to hold a number here.
+                    ' or is empty and a relative density exists.
                     ' The divisor comes from Umrechnung_Bezug_Betrieb for the selected Bezug_ID.
                     ' If it returns 2, a Dichte_rel of 1.2 gives Dichte 0.6.
                     DRP_Eingabe.Dichte = (1 / Umrechnung_Bezug_Betrieb(DRP_Eingabe.Temperatur_Bezug, DRP_Eingabe.Druck_Bezug, Temp_rel_C(DRP_Eingabe.Bezug_ID), Druck_rel_bar(DRP_Eingabe.Bezug_ID))) * DRP_Eingabe.Dichte_rel
@@ -513,6 +513,7 @@ Partial Public Class Form1
         ' The suggested name is base plus counter, e.g. "standard-1". Str puts a leading space
         ' before positive numbers, and Trim removes it.
         xml_name = InputBox("Filename ?", "Create XML-File to use in SAP ", xml_name + "-" + Str(xml_counter).Trim())
+        If xml_name = "" Then Exit Sub
         xml_counter = xml_counter + 1
         Dataset_IO.WriteXml(XML_Path + "\" + xml_name + ".xml")
 
@@ -557,6 +558,7 @@ Error_XML:
             ' The file is saved as path_sap\<name>.txt after trimming. Any error, including
             ' creating the folder, ends with the message below.
             eingabe1 = InputBox("write sizing result to textfile ", "filename ?", "SAP", , )
+            If eingabe1.Trim = "" Then Exit Sub
 
             Dim strm1 As StreamWriter = New StreamWriter(path_sap + "\" + eingabe1.Trim + ".txt")
             strm1.Write(Textclip.Text)
