@@ -273,9 +273,8 @@ L0:
 
 
     ''' <summary>
-    ''' Parse errors are not caught here and go to the caller. In the gas branch an empty box keeps
-    ''' the previous DRP_Eingabe value. In the fluid branch every box must hold a number, because
-    ''' Double.Parse("") throws a FormatException.
+    ''' Parse errors are not caught here and go to the caller. In both branches an empty box keeps
+    ''' the previous DRP_Eingabe value.
     ''' </summary>
     Public Sub werte_prüfen(ByVal gas_tab As Boolean)
         If gas_tab = True Then
@@ -307,21 +306,21 @@ L0:
 
         Else
 
-            ' These parses throw when a box is empty or does not match the current culture.
-            DRP_Eingabe.Temperatur = Double.Parse(IB_Temp_fl.Text.Trim)
-            DRP_Eingabe.Druck = Double.Parse(IB_Druck_fl.Text.Trim)
+            ' These parses throw when a box does not match the current culture.
+            If Not (IB_Temp_fl.Text = "") Then DRP_Eingabe.Temperatur = Double.Parse(IB_Temp_fl.Text.Trim)
+            If Not (IB_Druck_fl.Text = "") Then DRP_Eingabe.Druck = Double.Parse(IB_Druck_fl.Text.Trim)
             DRP_Eingabe.Temperatur_Einheit = CB_Temp_fl.Text.ToString.Trim
             DRP_Eingabe.Druck_Einheit = CB_druck_fl.Text.Trim
             DRP_Eingabe.Druck_ÜD = CB_Ueberdruck_fl.Text.Trim
 
             If DRP_Eingabe.Medium_Hand = True Then
-                DRP_Eingabe.Viskosität = Double.Parse(IB_Viskosität_fl.Text)
-                DRP_Eingabe.Dichte = Double.Parse(IB_Dichte_fl.Text)
+                If Not (IB_Viskosität_fl.Text = "") Then DRP_Eingabe.Viskosität = Double.Parse(IB_Viskosität_fl.Text)
+                If Not (IB_Dichte_fl.Text = "") Then DRP_Eingabe.Dichte = Double.Parse(IB_Dichte_fl.Text)
                 DRP_Eingabe.Viskosität_Einheit = CB_Viskosität_fl.Text.Trim
                 DRP_Eingabe.Dichte_Einheit = CB_Dichte_fl.Text.Trim
             End If
 
-            DRP_Eingabe.Qmax = Double.Parse(IB_Qmax_fl.Text)
+            If Not (IB_Qmax_fl.Text = "") Then DRP_Eingabe.Qmax = Double.Parse(IB_Qmax_fl.Text)
             DRP_Eingabe.qmax_Einheit = CB_DF_Einheit_fl.Text.Trim
 
             DRP_Eingabe.Bezugs_nr = Val(Bezug_nr_fl.Text.Trim()) 'Neu!!!
@@ -384,19 +383,19 @@ L0:
             If Not (IB_Qmax_gas.Text = "") Then DRP_Eingabe.Qmax = Double.Parse(IB_Qmax_gas.Text)
 
         Else
-            DRP_Eingabe.Temperatur = Double.Parse(IB_Temp_fl.Text.Trim)
-            DRP_Eingabe.Druck = Double.Parse(IB_Druck_fl.Text.Trim)
+            If Not (IB_Temp_fl.Text = "") Then DRP_Eingabe.Temperatur = Double.Parse(IB_Temp_fl.Text.Trim)
+            If Not (IB_Druck_fl.Text = "") Then DRP_Eingabe.Druck = Double.Parse(IB_Druck_fl.Text.Trim)
             DRP_Eingabe.Temperatur_Einheit = CB_Temp_fl.Text.ToString.Trim
             DRP_Eingabe.Druck_Einheit = CB_druck_fl.Text.Trim
             DRP_Eingabe.Druck_ÜD = CB_Ueberdruck_fl.Text.Trim
-            DRP_Eingabe.Viskosität = Double.Parse(IB_Viskosität_fl.Text)
-            DRP_Eingabe.Dichte = Double.Parse(IB_Dichte_fl.Text)
+            If Not (IB_Viskosität_fl.Text = "") Then DRP_Eingabe.Viskosität = Double.Parse(IB_Viskosität_fl.Text)
+            If Not (IB_Dichte_fl.Text = "") Then DRP_Eingabe.Dichte = Double.Parse(IB_Dichte_fl.Text)
             DRP_Eingabe.Viskosität_Einheit = CB_Viskosität_fl.Text.Trim
             DRP_Eingabe.Dichte_Einheit = CB_Dichte_fl.Text.Trim
             DRP_Eingabe.Bezugs_nr = Val(Bezug_nr_fl.Text.Trim())
             DRP_Eingabe.Bezugs_nr_ID = Val(Bezug_nr_ID_fl.Text.Trim())
             DRP_Eingabe.Bezugsgrösse_TXT = CB_Bezug_fl.Text.Trim()
-            DRP_Eingabe.Qmax = Double.Parse(IB_Qmax_fl.Text)
+            If Not (IB_Qmax_fl.Text = "") Then DRP_Eingabe.Qmax = Double.Parse(IB_Qmax_fl.Text)
             DRP_Eingabe.qmax_Einheit = CB_DF_Einheit_fl.Text.Trim
         End If
 
@@ -444,20 +443,20 @@ L0:
 
         Else
 
-            DRP_Eingabe.Temperatur = Double.Parse(IB_Temp_fl.Text.Trim)
-            DRP_Eingabe.Druck = Double.Parse(IB_Druck_fl.Text.Trim)
+            If Not (IB_Temp_fl.Text = "") Then DRP_Eingabe.Temperatur = Double.Parse(IB_Temp_fl.Text.Trim)
+            If Not (IB_Druck_fl.Text = "") Then DRP_Eingabe.Druck = Double.Parse(IB_Druck_fl.Text.Trim)
             DRP_Eingabe.Temperatur_Einheit = CB_Temp_fl.Text.ToString.Trim
             DRP_Eingabe.Druck_Einheit = CB_druck_fl.Text.Trim
             DRP_Eingabe.Druck_ÜD = CB_Ueberdruck_fl.Text.Trim
 
             If DRP_Eingabe.Medium_Hand = True Then
-                DRP_Eingabe.Viskosität = Double.Parse(IB_Viskosität_fl.Text)
-                DRP_Eingabe.Dichte = Double.Parse(IB_Dichte_fl.Text)
+                If Not (IB_Viskosität_fl.Text = "") Then DRP_Eingabe.Viskosität = Double.Parse(IB_Viskosität_fl.Text)
+                If Not (IB_Dichte_fl.Text = "") Then DRP_Eingabe.Dichte = Double.Parse(IB_Dichte_fl.Text)
                 DRP_Eingabe.Viskosität_Einheit = CB_Viskosität_fl.Text.Trim
                 DRP_Eingabe.Dichte_Einheit = CB_Dichte_fl.Text.Trim
             End If
 
-            DRP_Eingabe.Qmax = Double.Parse(IB_Qmax_fl.Text)
+            If Not (IB_Qmax_fl.Text = "") Then DRP_Eingabe.Qmax = Double.Parse(IB_Qmax_fl.Text)
             DRP_Eingabe.qmax_Einheit = CB_DF_Einheit_fl.Text.Trim
             DRP_Eingabe.Bezugs_nr = Val(Bezug_nr_fl.Text.Trim()) 'Neu!!!
             DRP_Eingabe.Bezugs_nr_ID = Val(Bezug_nr_ID_fl.Text.Trim())		'Neu!!!
