@@ -87,6 +87,13 @@ Public Class InputTests
     End Sub
 
     Public Shared Sub CheckRefuses(ByVal f As Oberfläche.Form1)
+        ' A box left empty keeps the value it had, on either tab.
+        f.TabControl1.SelectedIndex = 1
+        f.IB_Qmax_fl.Text = ""
+        Fire(f.IB_Qmax_fl, "LostFocus")
+        f.TabControl1.SelectedIndex = 0
+        f.IB_Temp_gas.Text = ""
+        Fire(f.IB_Temp_gas, "LostFocus")
         Choose(f, "RAGG")
         f.IB_Temp_gas.Text = "150"
         Fire(f.IB_Temp_gas, "LostFocus")
