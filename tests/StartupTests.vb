@@ -23,7 +23,7 @@ Public Class StartupTests
         For Each t As DataTable In Oberfläche.Variablen.Dataset_DRP.Tables
             If t.Rows.Count = 0 Then empty.Add(t.TableName)
         Next
-        ' only the work tables that the program makes itself (Datenbanken.2.vb) start empty
+        ' only the work tables that the program makes itself (Datenbanken.Anbinden.vb) start empty
         Assert.Equal("Anzeige,TAB_Nennweite,TAB_Prozessanschluss,TAB_Anzeigeteil,TAB_Gehäuse,TAB_Geräteausf,TAB_HiAus,TAB_Anschluss,TAB_Armatur,TAB_Rohr", String.Join(",", empty))
         Assert.NotEqual("", Oberfläche.Variablen.DB_Version)
         Assert.Equal(Oberfläche.Variablen.DB_Version, GetSetting("WELBETOR", "DUREP_V", "DB_INDEX_Rotameter"))

@@ -1,8 +1,0 @@
-Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
-#Region " Vom Windows Form Designer generierter Code "
-
-#End Region
-
-End Class
