@@ -50,7 +50,7 @@ Public Class CaniasTests
             Threading.Thread.Sleep(100)
         Loop
         Fire(f.Button13, "Click")
-        ' Tray menu: hide, show; closing the window keeps it running until the menu's exit.
+        ' Tray menu: hide, show; closing the window keeps it running until the menu's exit closes it.
         f.MenuItem20.PerformClick()
         Assert.False(f.Visible)
         f.MenuItem18.PerformClick()
@@ -58,5 +58,6 @@ Public Class CaniasTests
         Assert.True(f.Visible)
         f.MenuItem23.PerformClick()
         Assert.False(f.NotifyIcon1.Visible)
+        Assert.True(f.IsDisposed)
     End Sub
 End Class

@@ -10,6 +10,11 @@ Public Class ModelCodeTests
         Pass("ModelCodeTests.Glass")
     End Sub
 
+    <Fact>
+    Public Sub QuartzCodeFollowsSize()
+        Pass("ModelCodeTests.Quartz")
+    End Sub
+
     Shared Function Liste(ByVal c As ComboBox) As String
         Return String.Join("|", c.Items.Cast(Of Object).Select(Function(o) o.ToString))
     End Function
@@ -45,5 +50,16 @@ Public Class ModelCodeTests
         Assert.Equal("RAGG025G6PV-PVNNNBG002DSTI02F", f.ANZ_Modellcode.Text)
         f.AW_Skalenausf.Text = "Prozentskala"
         Assert.Equal("RAGG025G6PV-PVNNNBG002PSTI02F", f.ANZ_Modellcode.Text)
+    End Sub
+
+    Public Shared Sub Quartz(ByVal f As Oberfläche.Form1)
+        SizingTests.Rechnen(f, "RAQN", False, "l/min", "5")
+        SizingTests.Wählen(f)
+        f.BT_Modell_Code.PerformClick()
+        Assert.Equal("Schlauchanschluss PN10", Liste(f.AW_Prozessanschluss))
+        ' A new size refills the lists below it from that size's rows.
+        f.AW_Nennweite.Text = "DN25"
+        Assert.Equal("Innengewinde PN16", Liste(f.AW_Prozessanschluss))
+        Assert.Equal("RAQN025G6PV-PVNNNBG002DSTI02F", f.ANZ_Modellcode.Text)
     End Sub
 End Class

@@ -323,7 +323,10 @@ INSERT INTO Modell_GH (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennwei
 INSERT INTO Modell_QN (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
 (1,0,4,1,1,3,1,1,1,1,0,0.0,0,0),
 (2,0,5,1,2,3,1,1,1,1,0,0.0,0,0),
-(3,0,6,1,3,3,1,1,1,1,0,0.0,0,0);
+(3,0,6,1,3,3,1,1,1,1,0,0.0,0,0),
+(4,0,4,1,2,2,4,4,1,0,0,0.0,0,0),
+(5,0,5,1,3,2,4,4,1,0,0,0.0,0,0),
+(6,0,6,1,4,2,4,4,1,0,0,0.0,0,0);
 INSERT INTO Modell_GL (ID, Nr_MR_SWK_Komb, Nr_Messrohr, Nr_Messr_typ, Nr_Nennweite, Nr_Prozessanschl, Nr_Anschluss_Werkst, Nr_Armatur_Werkst, Nr_Geräteausf, Standard, Meld_Dämpf, Dämpfung, Option_Regler, Meld_Regler) VALUES
 (1,0,4,1,1,3,1,1,1,1,0,0.0,0,0),
 (2,0,5,1,2,3,1,1,1,1,0,0.0,0,0),

@@ -58,10 +58,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
-        ' Sets the flag Form1_Closing checks and removes the tray icon; the form is not closed
-        ' here.
+        ' Sets the flag Form1_Closing checks, removes the tray icon and closes the form, which
+        ' ends the program.
         beenden = True
         NotifyIcon1.Visible = False
+        Me.Close()
     End Sub
 
     Private Sub MenuItem20_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click

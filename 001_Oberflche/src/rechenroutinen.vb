@@ -135,7 +135,7 @@ Exit_:
 
     End Function
     ''' <summary>
-    ''' Multiplies by the unit factor and, for non-dynamic units, divides by Dichte_bezug. It
+    ''' Multiplies by the unit factor and, for non-dynamic units, also by Dichte_bezug. It
     ''' returns 0 for an empty or unmatched unit and does not update Viskosität_Einheit_ID.
     ''' </summary>
     Public Function Viskositaet_zu_mPas(ByVal wert As Double, ByVal Einheit As String) As Double
@@ -149,7 +149,7 @@ Exit_:
                 DRP_Eingabe.Viskosität_Einheit_F = F
                 DRP_Eingabe.Viskosität_Einheit_Dynamisch = dynamisch
                 If dynamisch = False Then
-                    Viskositaet_zu_mPas = wert * F / DRP_Eingabe.Dichte_bezug
+                    Viskositaet_zu_mPas = wert * F * DRP_Eingabe.Dichte_bezug
                 Else
                     Viskositaet_zu_mPas = wert * F
                 End If
@@ -1532,7 +1532,7 @@ Exit_:
 
                 GoTo jump
 
-            Case "RAQV"
+            Case "RAQN"
 
                 suche = "Nr_Messrohr=" + DRP_Eingabe.Auswahl_MR_ID.ToString + " and Nr_nennweite=" + DRP_Eingabe.Auswahl_Nennweite_ID.ToString
 
@@ -1957,11 +1957,11 @@ Exit_:
                     Datarow_TAB_Nennweite("ID") = Dataview_Nennweite(0).Row("ID")
                     Datarow_TAB_Nennweite("Anzeige_reihe") = Dataview_Nennweite(0).Row("Anzeige_reihe")
                     If DRP_Eingabe.Modell = "RAMC" Or DRP_Eingabe.Modell = "RAGM" Then
-                        Datarow_TAB_Nennweite("Meld_Dämpf") = Dataview_ModellCode(0).Row("Meld_Dämpf")
-                        Datarow_TAB_Nennweite("Dämpfung") = Dataview_ModellCode(0).Row("Dämpfung")
+                        Datarow_TAB_Nennweite("Meld_Dämpf") = Dataview_ModellCode(j - 1).Row("Meld_Dämpf")
+                        Datarow_TAB_Nennweite("Dämpfung") = Dataview_ModellCode(j - 1).Row("Dämpfung")
                     End If
                     If DRP_Eingabe.Modell = "RAKD" Then
-                        Datarow_TAB_Nennweite("Meld_regler") = Dataview_ModellCode(0).Row("Meld_Regler")
+                        Datarow_TAB_Nennweite("Meld_regler") = Dataview_ModellCode(j - 1).Row("Meld_Regler")
                         DRP_Eingabe.Auswahl_Geräteausf_Meld_Regler = Dataview_ModellCode(0).Row("Meld_Regler")
                         DRP_Eingabe.Auswahl_Geräteausf_Option_Regler = Dataview_ModellCode(0).Row("Option_Regler")
 
