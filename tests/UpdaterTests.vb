@@ -115,6 +115,17 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
+    Public Sub MissingPackageIsNotReportedAsSuccess()
+        Dim folder As String = Packages(Path.Combine(dir, "cd"))
+        File.Delete(Path.Combine(folder, "prog.zip"))
+        Dim seen As String = Start(Installed(), Versions()(0), Versions()(1), "set:UPDATE:FILE=1", "do:click", "do:file:" & Path.Combine(folder, "impressum.zip"), "do:yes", "do:exit")
+        Assert.Contains("not install prog.zip", seen)
+        Assert.Contains("update stoped", seen)
+        Assert.DoesNotContain("update successful", seen)
+        Assert.Equal("rotameter 0005", File.ReadAllText(Path.Combine(dir, "db", "rotameter.mdb")))
+    End Sub
+
+    <Fact>
     Public Sub MenuChoiceIsSavedAndShown()
         Assert.Contains("TITLE " & Title & " File Version", Start(Installed(), "do:menu:4", "do:exit"))
         Dim seen As String = Start("do:menu:2", "do:exit")

@@ -183,7 +183,8 @@ Public Class DRP_Update
                     Daten_kopieren()
                 End If
 
-                writetoinfo("update successful", COLORCOMMAND)
+                ' A package that failed to install sets Abbruch.
+                If Not Abbruch Then writetoinfo("update successful", COLORCOMMAND) Else writetoinfo("update stoped", COLORERROR)
             Else
                 writetoinfo("update stoped", COLORERROR)
             End If
@@ -513,7 +514,7 @@ Public Class DRP_Update
                 End If
 
 
-                If name = "" Then GoTo weiter
+                If name = "" OrElse Not Im_Ordner(Client_Path & "\" & Client_Temp_path, Client_Path & "\" & Client_Temp_path & "\" & name) Then GoTo weiter
                 Try
                 Catch
                     MsgBox(name & " NICHT VORHANDEN")
@@ -564,6 +565,13 @@ weiter:
                     GoTo weiter
                 End If
             End If
+            ' Names from the impressum may not lead out of the install or package folder.
+            If Not (Im_Ordner(Client_Inst_path, Client_Inst_path & "\" & Verzeichnis) And Im_Ordner(Client_Inst_path & "\" & Verzeichnis, Client_Inst_path & "\" & Verzeichnis & "\" & clientname.Trim) _
+                    And Im_Ordner(Client_Path & "\" & Client_Temp_path, Client_Path & "\" & Client_Temp_path & "\" & hostname)) Then
+                writetoinfo("not install " & hostname, COLORERROR)
+                Abbruch = True
+                GoTo weiter
+            End If
             '  delete old versions
             If clientname <> "" Then
                 Try
@@ -577,13 +585,20 @@ weiter:
             End If
             If Verzeichnis = "" Then
                 nresult = sevZIP_UnzipEx(Client_Path & "\" & Client_Temp_path & "\" & hostname, Client_Inst_path, "*.*", 0, "", 2, 0)
+                If nresult < 0 Then
+                    writetoinfo("not install " & hostname, COLORERROR)
+                    Abbruch = True
+                    GoTo weiter
+                End If
                 writetoinfo("install " & hostname, COLORCOMMAND)
             Else
                 Try
                     nresult = sevZIP_UnzipEx(Client_Path & "\" & Client_Temp_path & "\" & hostname, Client_Inst_path & "\" & Verzeichnis, "*.*", 0, "", 2, 0)
+                    If nresult < 0 Then Throw New IO.IOException(hostname)
                     writetoinfo("install " & hostname, COLORCOMMAND)
                 Catch
                     writetoinfo("not install " & hostname, COLORCOMMAND)
+                    Abbruch = True
                     GoTo weiter
                 End Try
             End If
@@ -625,6 +640,13 @@ weiter:
                     GoTo weiter
                 End If
             End If
+            ' Names from the impressum may not lead out of the install or package folder.
+            If Not (Im_Ordner(Client_Inst_path, Client_Inst_path & "\" & Verzeichnis) And Im_Ordner(Client_Inst_path & "\" & Verzeichnis, Client_Inst_path & "\" & Verzeichnis & "\" & clientname.Trim) _
+                    And Im_Ordner(File_Import_path, File_Import_path & hostname)) Then
+                writetoinfo("not install " & hostname, COLORERROR)
+                Abbruch = True
+                GoTo weiter
+            End If
             '  delete old versions
             If clientname <> "" Then
                 Try
@@ -638,13 +660,20 @@ weiter:
             End If
             If Verzeichnis = "" Then
                 nresult = sevZIP_UnzipEx(File_Import_path & hostname, Client_Inst_path, "*.*", 0, "", 2, 0)
+                If nresult < 0 Then
+                    writetoinfo("not install " & hostname, COLORERROR)
+                    Abbruch = True
+                    GoTo weiter
+                End If
                 writetoinfo("install " & hostname, COLORCOMMAND)
             Else
                 Try
                     nresult = sevZIP_UnzipEx(File_Import_path & hostname, Client_Inst_path & "\" & Verzeichnis, "*.*", 0, "", 2, 0)
+                    If nresult < 0 Then Throw New IO.IOException(hostname)
                     writetoinfo("install " & hostname, COLORCOMMAND)
                 Catch
                     writetoinfo("not install " & hostname, COLORCOMMAND)
+                    Abbruch = True
                     GoTo weiter
                 End Try
             End If
@@ -653,6 +682,15 @@ weiter:
         Next
     End Sub
 
+
+    ''' <summary>
+    ''' True when Pfad, with its ".." resolved, is the folder Ordner or lies inside it.
+    ''' </summary>
+    Private Function Im_Ordner(ByVal Ordner As String, ByVal Pfad As String) As Boolean
+        Dim s As Char = IO.Path.DirectorySeparatorChar
+        Ordner = IO.Path.GetFullPath(Ordner.Replace("\"c, s)).TrimEnd(s) & s
+        Return (IO.Path.GetFullPath(Pfad.Replace("\"c, s)).TrimEnd(s) & s).StartsWith(Ordner, StringComparison.OrdinalIgnoreCase)
+    End Function
 
     Public Function auswerten_impressum() As Boolean
         auswerten_impressum = False

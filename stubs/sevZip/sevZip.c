@@ -2,7 +2,8 @@
    updater calls (002_DRPUPDATE/src/DRP_Update.vb), on Debian's libzip. Mono finds it as
    libsevZip32.so next to DRPUPDATE.exe. The strings come from VB as writable buffers that
    Mono copies back, so they are copied here and never changed. Entries are extracted flat
-   (subfolder 0), every file ("*.*"), overwriting. */
+   (subfolder 0), every file ("*.*"), overwriting. UnZipEx returns the number of files written,
+   or -1 when the archive cannot be opened or a file cannot be written. */
 #include <stdint.h>
 #include <stdio.h>
 #include <stdlib.h>
@@ -36,7 +37,7 @@ int64_t UnZipEx(char *zipFile, char *destPath, char *fileSpec, int64_t subFolder
                 char *password, int64_t overwrite, int64_t status)
 {
     char *zpath = unix_path(zipFile), *dest = unix_path(destPath);
-    int err, count = 0;
+    int err, count = 0, failed = 0;
     zip_int64_t i, n;
     zip_t *za = zip_open(zpath, ZIP_RDONLY, &err);
     if (!za) { free(zpath); free(dest); return -1; }
@@ -56,12 +57,12 @@ int64_t UnZipEx(char *zipFile, char *destPath, char *fileSpec, int64_t subFolder
             while ((len = zip_fread(zf, buf, sizeof buf)) > 0) fwrite(buf, 1, len, f);
             fclose(f);
             count++;
-        }
+        } else failed = 1;
         zip_fclose(zf);
         free(out);
     }
     zip_close(za);
     free(zpath);
     free(dest);
-    return count;
+    return failed ? -1 : count;
 }
